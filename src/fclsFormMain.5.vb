@@ -1,0 +1,747 @@
+Imports System
+Imports System.IO.Ports
+Imports Microsoft.Office.Interop
+Imports System.Threading
+
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Security.Permissions
+
+Partial Public Class fclsFormMain
+    Inherits System.Windows.Forms.Form
+
+#Region "Modules Configuration"
+    ''' <summary>
+    ''' Reads the selected module over Modbus RTU at 19200 baud and fills rows 1 to 5 and 8 of the
+    ''' grid and the matching list items. Any early Exit Sub leaves blnDone False, so Finally shows
+    ''' the communication error, except when the serial parameter check fails.
+    ''' </summary>
+    Public Sub EditIP_Serial()
+        'Retrieve all available module information from Serial Adapter Modbus RTU
+
+        Dim objCom As EthernetCom
+        Dim objSerialCom As SerialCom
+        Dim blnException As Boolean
+        Dim Slave_Buffer As Byte()
+        Dim intModbusTimeout As Integer
+
+
+        Dim strTemp As String = ""
+        Dim strIPAddress As String = ""
+        Dim items As New ListViewItem
+        Dim blnDone As Boolean = False
+        Dim strData As String = ""
+        Dim bytSetBits As Byte
+        Dim c As Integer
+
+        bytSetBits = 248
+        strTemp = vbNullChar & vbNullChar & vbNullChar
+        strTemp = strTemp & Chr(bytSetBits)
+
+        Dim lview As New ListView
+        lview = lstEthernetDetails
+
+
+        objCom = New EthernetCom
+        ' Six-byte read request: unit, function 3, start register high and low, register count
+        ' high and low. RS232Communicate1 adds the CRC.
+        Slave_Buffer = New Byte(5) {}
+        objSerialCom = New SerialCom
+        blnException = False
+        Try
+            Try
+                tsbReadModule.Enabled = False
+
+
+                FilLEthernetDetailsSerial()
+
+
+                If objSerialCom.CheckSerialParameters(SerialConfig) = False Then
+                    blnDone = True
+                    Exit Sub
+                End If
+
+                Slave_Buffer(0) = SerialConfig.UnitID
+                Slave_Buffer(1) = &H3
+                Slave_Buffer(2) = &HF3
+                Slave_Buffer(3) = &H7C
+                Slave_Buffer(4) = &H0
+                Slave_Buffer(5) = &H4
+                SerialConfig.Txbytes = Slave_Buffer
+
+                ' This is the full reply length, CRC included. RS232Communicate1 drops the first 4
+                ' and last 2 bytes, so 10 bytes leave 4 data bytes, which is 8 hex characters.
+                SerialConfig.BytesToRead = 10
+
+                ' Set before RS232Communicate1, which opens the port if it is closed.
+                SerialPort1.BaudRate = 19200
+
+
+                strData = RS232Communicate1(SerialConfig, blnException)
+                If blnException = True Then Exit Sub
+                If strData.Length <> 8 Then Exit Sub
+                items = lstEthernetDetails.Items.Item(2)
+                ' Data bytes 1 and 2 are shown as major.minor with a two-digit minor, for example
+                ' 01 12 gives "1.18".
+                strIPAddress = CInt(Val("&h" & strData.Substring(2, 2))).ToString & "." & CInt(Val("&h" & strData.Substring(4, 2))).ToString("00")
+                items.SubItems.Item(1).Text = strIPAddress
+                dgv_EthernetConfig.Item(1, 2).Value = strIPAddress
+                dgv_EthernetConfig.Item(1, 2).ReadOnly = True
+
+                Dim bytMajor, bytMinor As Byte
+                bytMajor = Val("&h" & strData.Substring(2, 2))
+                bytMinor = Val("&h" & strData.Substring(4, 2))
+                ' For example 0x01, 0x12 gives 274. The feature checks against 272, 274 and 275
+                ' compare this combined number.
+                g_intCurrentFirmVersion = (CInt(bytMajor) * 256) + CInt(bytMinor)
+
+                Dim combo As DataGridViewComboBoxCell
+                combo = New DataGridViewComboBoxCell()
+
+
+                ' The item list must be in place before the value is assigned, because "Enabled
+                ' only for -1 count" is only a valid value from version 274 up.
+                If (g_intCurrentFirmVersion >= 274) Then
+                    combo.Items.AddRange(New Object() {"Enabled", "Disabled", "Enabled only for -1 count"})
+                Else
+                    combo.Items.AddRange(New Object() {"Enabled", "Disabled"})
+                End If
+                dgv_EthernetConfig.Item(1, 3) = combo
+
+                '****************************************
+                '**********Set Bits ***********
+                '****************************************
+                bytSetBits = Val("&h" & strData.Substring(0, 2))
+                strTemp = "Disabled"
+                ' Data byte 0: bit 7 (128) enables the count option. Bit 5 (32) narrows it to -1
+                ' counts, and is read only from version 274 up.
+                If (bytSetBits And 128) = 128 Then
+                    strTemp = "Enabled"
+                    If (g_intCurrentFirmVersion >= 274) Then
+                        If (bytSetBits And 32) = 32 Then
+                            strTemp = "Enabled only for -1 count"
+                        End If
+                    End If
+                End If
+                items = lstEthernetDetails.Items.Item(3)
+                items.SubItems.Item(1).Text = strTemp
+                dgv_EthernetConfig.Item(1, 3).Value = strTemp
+
+
+                '****************************************
+                '**********Half Duplex ***********
+                '****************************************
+                strTemp = "Disabled"
+                ' Bit 6 (64) of the same flag byte is half duplex.
+                If (bytSetBits And 64) = 64 Then
+                    strTemp = "Enabled"
+                End If
+                items = lstEthernetDetails.Items.Item(5)
+                items.SubItems.Item(1).Text = strTemp
+
+
+                combo = New DataGridViewComboBoxCell()
+
+
+                combo.Items.AddRange(New Object() {"Enabled", "Disabled"})
+                dgv_EthernetConfig.Item(1, 8) = combo
+                dgv_EthernetConfig.Item(1, 8).Value = strTemp
+
+                combo = New DataGridViewComboBoxCell()
+                ' Items use the same "00" format as the unit ID text below, so that combo.Value
+                ' matches an entry, for example 5 gives "05".
+                For bytI As Integer = 0 To 255
+                    combo.Items.Add(bytI.ToString("00"))
+                Next
+                '****************************************
+                '**********Unit ID ***********
+                '****************************************
+                items = lstEthernetDetails.Items.Item(1)
+                strTemp = CInt(Val("&h" & strData.Substring(6, 2))).ToString("00")
+                combo.Value = strTemp
+                items.SubItems.Item(1).Text = strTemp
+                dgv_EthernetConfig.Item(1, 1) = combo
+
+                ' Hardware version register, read only from firmware 275. The 8-byte reply leaves
+                ' 2 data bytes, which is 4 hex characters.
+                If g_intCurrentFirmVersion >= 275 Then
+                    Slave_Buffer(0) = SerialConfig.UnitID
+                    Slave_Buffer(1) = &H3
+                    Slave_Buffer(2) = &HF3
+                    Slave_Buffer(3) = &H7A
+                    Slave_Buffer(4) = &H0
+                    Slave_Buffer(5) = &H2
+                    SerialConfig.BytesToRead = 8
+
+                    SerialPort1.BaudRate = 19200
+
+
+                    strData = RS232Communicate1(SerialConfig, blnException)
+
+                    If blnException = True Then Exit Sub
+                    If strData.Length <> 4 Then Exit Sub
+
+                    strTemp = CInt(Val("&h" & strData.Substring(0, 2))).ToString() & "." & CInt(Val("&h" & strData.Substring(2, 2))).ToString()
+                    ' The hardware version is appended to row 2 after the firmware version, giving
+                    ' for example "1.19 / 2.0".
+                    items = lstEthernetDetails.Items.Item(2)
+                    dgv_EthernetConfig.Item(0, 2).Value = "Firmware / Hardware Version"
+                    dgv_EthernetConfig.Item(1, 2).Value = dgv_EthernetConfig.Item(1, 2).Value & " / " & strTemp
+                    items.SubItems.Item(0).Text = "Firmware / Hardware Version"
+                    items.SubItems.Item(1).Text = items.SubItems.Item(1).Text + " / " + strTemp
+
+
+                End If
+
+
+                ' Below 273 the timeout register is not read and 30 seconds is assumed.
+                If g_intCurrentFirmVersion > 272 Then
+
+                    Slave_Buffer(0) = SerialConfig.UnitID
+                    Slave_Buffer(1) = &H3
+                    Slave_Buffer(2) = &HF4
+                    Slave_Buffer(3) = &H4C
+                    Slave_Buffer(4) = &H0
+                    Slave_Buffer(5) = &H2
+                    SerialConfig.Txbytes = Slave_Buffer
+
+                    SerialConfig.BytesToRead = 8
+
+
+                    strData = RS232Communicate1(SerialConfig, blnException)
+                    If blnException = True Then Exit Sub
+                    If strData.Length <> 4 Then Exit Sub
+
+                    bytMajor = Val("&h" & strData.Substring(0, 2))
+                    bytMinor = Val("&h" & strData.Substring(2, 2))
+                    intModbusTimeout = CInt(bytMajor) * 256 + CInt(bytMinor)
+                    ' The register counts 5 ms steps, for example 6000 gives 30 seconds. The
+                    ' Double result is rounded when stored in the Integer.
+                    intModbusTimeout = intModbusTimeout * 0.005
+                Else
+                    intModbusTimeout = 30
+                End If
+
+
+                combo = New DataGridViewComboBoxCell()
+                For bytI As Integer = 30 To 300
+                    combo.Items.Add(bytI.ToString("00"))
+                Next
+                dgv_EthernetConfig.Item(1, 4) = combo
+                dgv_EthernetConfig.Item(2, 4).Value = "Seconds"
+                ' The combo offers only 30 to 300. Out-of-range values still show in the list but
+                ' leave the combo unset.
+                If intModbusTimeout >= 30 And intModbusTimeout <= 300 Then
+                    combo.Value = intModbusTimeout.ToString
+                End If
+                items = lstEthernetDetails.Items.Item(4)
+                items.SubItems.Item(1).Text = intModbusTimeout.ToString & " Sec."
+                Dim [boolean] As DataGridViewCheckBoxCell
+                [boolean] = New DataGridViewCheckBoxCell()
+                ' The checkbox row starts unchecked on every read.
+                dgv_EthernetConfig.Item(1, 5) = [boolean]
+                dgv_EthernetConfig.Item(1, 5).Value = False
+                EnableModulesTab()
+                blnDone = True
+                For c = 0 To dgv_EthernetConfig.RowCount - 1
+                    dgv_EthernetConfig.Item(0, c).Style.BackColor = Color.LightYellow
+                    dgv_EthernetConfig.Item(1, c).Style.BackColor = Color.White
+                    dgv_EthernetConfig.Item(2, c).Style.BackColor = Color.LightYellow
+                Next
+
+                bytTimerFunction = bytTimerFunction Or (&H1)
+                Exit Sub
+            Catch ex As Exception
+                DisableModulesTab()
+            End Try
+
+
+        Finally
+            ' Reached on every exit from the inner Try, so the message shows for both exceptions
+            ' and early Exit Sub.
+            If blnDone = False Then
+                MessageBox.Show("Some configurations could not be read" + Environment.NewLine + "Verify Module is powered up and in RUN Mode", "Communication error", MessageBoxButtons.OK)
+            End If
+            TabControl2.SelectedIndex = 0
+            If SerialPort1.IsOpen Then SerialPort1.Close()
+
+            tsbReadModule.Enabled = True
+            ' The serial path resets the port too, so the next Modbus TCP call uses 502.
+            NetworkConfig.Port = 502
+        End Try
+    End Sub
+
+
+    ''' <summary>
+    ''' Reads the module selected in lstUDPSearch. Its config block comes from port 30718, then
+    ''' Modbus registers come from port 502. Row indices here differ from EditIP_Serial.
+    ''' </summary>
+    Public Sub EditIP()
+        FillEthernetDetails()
+
+        If lstUDPSearch.SelectedItems.Count = 0 Then
+            My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
+            Exit Sub
+        End If
+        Dim objCom As EthernetCom
+        Dim strTemp As String = ""
+        Dim strIPAddress As String = ""
+        Dim items As New ListViewItem
+        Dim blnDone As Boolean = False
+        Dim strData As String = ""
+        Dim bytSetBits As Byte
+        Dim c As Integer
+
+        bytSetBits = 248
+        strTemp = vbNullChar & vbNullChar & vbNullChar
+        strTemp = strTemp & Chr(bytSetBits)
+
+        Dim lview As New ListView
+        lview = lstEthernetDetails
+
+
+        objCom = New EthernetCom
+
+        Try
+            Dim strTxD2 As String
+
+
+            If lstUDPSearch.SelectedItems.Count = 0 Then Exit Sub
+            Dim intSelected, x As Integer
+            intSelected = lstUDPSearch.SelectedIndices(0)
+            gblIPSelect = lstUDPSearch.Items(intSelected).SubItems.Item(1).Text
+            ' A malformed address text throws here, and the Catch then disables the modules tab.
+            NetworkConfig.IP = IPAddress.Parse(lstUDPSearch.Items(intSelected).SubItems.Item(1).Text)
+            NetworkConfig.Port = 30718
+
+
+            NetworkConfig.strTxData = vbNullChar & vbNullChar & vbNullChar & Chr(248)
+            NetworkConfig.readBytes = 124
+            NetworkConfig.formatstring = False
+            strData = objCom.TCPCommunicate(NetworkConfig)
+            If strData = "" Then Exit Sub
+            ' The data is parsed as hex pairs, so 248 characters hold 124 bytes. The first 8
+            ' characters (4 bytes) are skipped below.
+            If strData.Length <> 248 Then Exit Sub
+            strData = strData.Substring(8, strData.Length - 8)
+            '*************Get IP Address***********
+            For x = 0 To 3
+                intSelected = Val("&H" & strData.Substring(x * 2, 2))
+                strIPAddress = strIPAddress & intSelected.ToString("0") & "."
+            Next
+            items = lstEthernetDetails.Items.Item(1)
+            gblIPSelect = strIPAddress.Substring(0, strIPAddress.Length - 1)
+            items.SubItems.Item(1).Text = gblIPSelect
+            Dim txtCell As DataGridViewTextBoxCell
+            txtCell = New DataGridViewTextBoxCell()
+            dgv_EthernetConfig.Item(1, 1) = txtCell
+
+            dgv_EthernetConfig.Item(1, 1).Value = gblIPSelect
+
+
+            '*************Get Subnet Mask***********
+            strIPAddress = ""
+            For x = 0 To 3
+                ' The second four-byte group starts at character 24, which is byte 12 after the
+                ' skip.
+                intSelected = Val("&H" & strData.Substring((x * 2) + 24, 2))
+                strIPAddress = strIPAddress & intSelected.ToString("0") & "."
+            Next
+            items = lstEthernetDetails.Items.Item(3)
+            items.SubItems.Item(1).Text = strIPAddress.Substring(0, strIPAddress.Length - 1)
+            dgv_EthernetConfig.Item(1, 3).Value = strIPAddress.Substring(0, strIPAddress.Length - 1)
+
+            '*************Get Gateway***********
+            strIPAddress = ""
+            ' One byte at character 12 is used as a shift count. The mask is printed high byte
+            ' first, for example 8 gives FFFFFF00, shown as 255.255.255.0. Integer shifts use only
+            ' the low 5 bits, so 32 gives 255.255.255.255.
+            intSelected = Val("&H" & strData.Substring((3 * 2) + 6, 2))
+            intSelected = -1 << intSelected
+            Dim bytTimeoutCT As Byte
+            Dim intModbusTimeout As Integer
+            For x = 3 To 0 Step -1
+                bytTimeoutCT = 255 And (intSelected >> (x * 8))
+                strIPAddress = strIPAddress & bytTimeoutCT.ToString() & "."
+            Next
+            items = lstEthernetDetails.Items.Item(2)
+            items.SubItems.Item(1).Text = strIPAddress.Substring(0, strIPAddress.Length - 1)
+            dgv_EthernetConfig.Item(1, 2).Value = strIPAddress.Substring(0, strIPAddress.Length - 1)
+
+            NetworkConfig.Port = 502
+            ' Modbus TCP frame: transaction 1, protocol 0, length 6, unit 255, function 3. It
+            ' reads the same registers as the serial request in EditIP_Serial.
+            NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & _
+                                            vbNullChar & Chr(6) & Chr(255) & Chr(3) & _
+                                            Chr(243) & "|" & vbNullChar & Chr(4)
+            NetworkConfig.readBytes = 14
+            NetworkConfig.formatstring = True
+            strData = objCom.TCPCommunicate(NetworkConfig)
+            If strData = "" Then Exit Sub
+            ' The reply must yield 4 data bytes, which is 8 hex characters. Its layout matches the
+            ' serial reply: flags, firmware major, firmware minor, unit ID.
+            If strData.Length <> 8 Then Exit Sub
+            items = lstEthernetDetails.Items.Item(5)
+            strTemp = CInt(Val("&h" & strData.Substring(2, 2))).ToString & "." & CInt(Val("&h" & strData.Substring(4, 2))).ToString("00")
+            items.SubItems.Item(1).Text = strTemp
+            dgv_EthernetConfig.Item(1, 5).Value = strTemp
+            dgv_EthernetConfig.Item(1, 5).ReadOnly = True
+
+
+            Dim bytMajor, bytMinor As Byte
+            bytMajor = Val("&h" & strData.Substring(2, 2))
+            bytMinor = Val("&h" & strData.Substring(4, 2))
+            g_intCurrentFirmVersion = (CInt(bytMajor) * 256) + CInt(bytMinor)
+
+            If g_intCurrentFirmVersion >= 275 Then
+                NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & _
+                                            vbNullChar & Chr(6) & Chr(255) & Chr(3) & _
+                                            Chr(243) & "z" & vbNullChar & Chr(2)
+                NetworkConfig.readBytes = 12
+                NetworkConfig.formatstring = True
+                strTxD2 = objCom.TCPCommunicate(NetworkConfig)
+                If strTxD2 = "" Then Exit Sub
+                ' Unlike the serial path, a reply of another length keeps the firmware-only text
+                ' and carries on.
+                If strTxD2.Length = 4 Then
+                    strTemp = CInt(Val("&h" & strTxD2.Substring(0, 2))).ToString() & "." & CInt(Val("&h" & strTxD2.Substring(2, 2))).ToString()
+                    dgv_EthernetConfig.Item(0, 5).Value = "Firmware / Hardware Version"
+                    ' items still refers to list item 5, set above.
+                    dgv_EthernetConfig.Item(1, 5).Value = dgv_EthernetConfig.Item(1, 5).Value & " / " & strTemp
+                    items.SubItems.Item(0).Text = "Firmware / Hardware Version"
+                    items.SubItems.Item(1).Text = items.SubItems.Item(1).Text + " / " + strTemp
+                End If
+            End If
+
+            '*************Get Combo:CT_PULSE_ENABLE***********
+
+            Dim combo As DataGridViewComboBoxCell
+            combo = New DataGridViewComboBoxCell()
+
+
+            If (g_intCurrentFirmVersion >= 274) Then
+                combo.Items.AddRange(New Object() {"Enabled", "Disabled", "Enabled only for -1 count"})
+            Else
+                combo.Items.AddRange(New Object() {"Enabled", "Disabled"})
+            End If
+            dgv_EthernetConfig.Item(1, 6) = combo
+
+
+            bytSetBits = Val("&h" & strData.Substring(0, 2))
+            strTemp = "Disabled"
+            If (bytSetBits And 128) = 128 Then
+                strTemp = "Enabled"
+                If (g_intCurrentFirmVersion >= 274) Then
+                    If (bytSetBits And 32) = 32 Then
+                        strTemp = "Enabled only for -1 count"
+                    End If
+                End If
+            End If
+            items = lstEthernetDetails.Items.Item(6)
+            items.SubItems.Item(1).Text = strTemp
+            dgv_EthernetConfig.Item(1, 6).Value = strTemp
+            '*************Get Combo:Half Duplex***********
+            strTemp = "Disabled"
+            If (bytSetBits And 64) = 64 Then
+                strTemp = "Enabled"
+            End If
+            items = lstEthernetDetails.Items.Item(8)
+            items.SubItems.Item(1).Text = strTemp
+
+            combo = New DataGridViewComboBoxCell()
+
+
+            combo.Items.AddRange(New Object() {"Enabled", "Disabled"})
+            dgv_EthernetConfig.Item(1, 11) = combo
+
+            dgv_EthernetConfig.Item(1, 11).Value = strTemp
+
+            combo = New DataGridViewComboBoxCell()
+            For x = 0 To 255
+                combo.Items.Add(x.ToString("00"))
+            Next
+            '****************************************
+            '**********Unit ID ***********
+            '****************************************
+            items = lstEthernetDetails.Items.Item(4)
+            ' The unit ID sits in row 4 here but in row 1 on the serial layout.
+            strTemp = CInt(Val("&h" & strData.Substring(6, 2))).ToString("00")
+            combo.Value = strTemp
+            items.SubItems.Item(1).Text = strTemp
+            dgv_EthernetConfig.Item(1, 4) = combo
+            '*************Get Polling Timeout***********
+            If g_intCurrentFirmVersion > 272 Then
+
+                NetworkConfig.Port = 502
+                NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & _
+                                                vbNullChar & Chr(6) & Chr(255) & Chr(3) & _
+                                                Chr(244) & "L" & vbNullChar & Chr(2)
+                NetworkConfig.readBytes = 12
+                NetworkConfig.formatstring = True
+                strData = objCom.TCPCommunicate(NetworkConfig)
+                ' An empty reply also fails this length test and ends the read.
+                If strData.Length <> 4 Then Exit Sub
+                bytMajor = Val("&h" & strData.Substring(0, 2))
+                bytMinor = Val("&h" & strData.Substring(2, 2))
+                intModbusTimeout = CInt(bytMajor) * 256 + CInt(bytMinor)
+                intModbusTimeout = intModbusTimeout * 0.005
+            Else
+                intModbusTimeout = 30
+            End If
+
+
+            combo = New DataGridViewComboBoxCell()
+            For x = 30 To 300
+                combo.Items.Add(x.ToString("00"))
+            Next
+            dgv_EthernetConfig.Item(1, 7) = combo
+            dgv_EthernetConfig.Item(2, 7).Value = "Seconds"
+            If intModbusTimeout >= 30 And intModbusTimeout <= 300 Then
+                combo.Value = intModbusTimeout.ToString
+            End If
+            items = lstEthernetDetails.Items(7)
+            items.SubItems.Item(1).Text = intModbusTimeout.ToString & " Sec."
+
+
+            Dim [boolean] As DataGridViewCheckBoxCell
+            [boolean] = New DataGridViewCheckBoxCell()
+            dgv_EthernetConfig.Item(1, 8) = [boolean]
+            dgv_EthernetConfig.Item(1, 8).Value = False
+            EnableModulesTab()
+            blnDone = True
+            For c = 0 To dgv_EthernetConfig.RowCount - 1
+                dgv_EthernetConfig.Item(0, c).Style.BackColor = Color.LightYellow
+                dgv_EthernetConfig.Item(1, c).Style.BackColor = Color.White
+                dgv_EthernetConfig.Item(2, c).Style.BackColor = Color.LightYellow
+            Next
+            ' Bit 0 is set only after a complete read. Other bits are kept.
+            bytTimerFunction = bytTimerFunction Or (&H1)
+            Exit Sub
+        Catch ex As Exception
+            DisableModulesTab()
+        Finally
+            If blnDone = False Then
+                MessageBox.Show("Some configurations could not be read" + Environment.NewLine + "Verify Module is powered up and in RUN Mode", "Communication error", MessageBoxButtons.OK)
+            End If
+            TabControl2.SelectedIndex = 0
+
+
+            NetworkConfig.Port = 502
+        End Try
+    End Sub
+
+    Private Sub lstUDPSearch_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If lstUDPSearch.SelectedItems.Count > 0 Then EditIP()
+    End Sub
+
+    Private Sub mnuEdit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        EditIP()
+
+    End Sub
+
+    Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        EditIP()
+    End Sub
+
+
+    ''' <summary>
+    ''' Lets only the digits 0-9, backspace (8) and the period (46) reach the editing control. Every
+    ''' other key is swallowed.
+    ''' </summary>
+    Public Sub dgv_EthernetConfig_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        Try
+            Dim intKey As Integer
+            Dim blnDone As Boolean
+            blnDone = False
+            intKey = Asc(e.KeyChar)
+            If intKey >= 48 And intKey <= 57 Then     '0-9
+                blnDone = True
+            ElseIf intKey = 8 Then
+                blnDone = True
+            ElseIf intKey = 46 Then
+                blnDone = True
+            End If
+
+            If blnDone = False Then e.Handled = True
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub DataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+        Try
+            AddHandler e.Control.KeyPress, AddressOf dgv_EthernetConfig_KeyPress
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+#End Region
+
+
+    Private Sub mnuEdit1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        EditIP()
+    End Sub
+
+    Private Sub mnuSearch1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        UDPSearch()
+
+    End Sub
+
+    ''' <summary>
+    ''' Any change of selection disables the modules tab until a new read enables it. Clearing the
+    ''' selection also stops tmrTimer.
+    ''' </summary>
+    Private Sub lstUDPSearch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If lstUDPSearch.SelectedItems.Count > 0 Then
+                mnuEdit1.Enabled = True
+                DisableModulesTab()
+            Else
+                tmrTimer.Enabled = False
+                mnuEdit1.Enabled = False
+                DisableModulesTab()
+            End If
+            FillEthernetDetails()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+
+
+    ''' <summary>
+    ''' Appends the CRC to SerialConfig.Txbytes, sends it, and waits up to 1.25 s per attempt for
+    ''' exactly BytesToRead bytes with a valid CRC. Returns the data bytes as uppercase hex, or ""
+    ''' on failure. On exception it closes the port and sets blnException.
+    ''' </summary>
+    Public Function RS232Communicate1(ByVal SerialConfig As SerialConfig, ByRef blnException As Boolean) As String
+        Dim strReturn As String = ""
+        Dim strData2 As String = ""
+        Dim strData As String = ""
+        Dim bytCounter As Byte = 0
+        Dim c As Integer
+        blnException = False
+
+        Dim bytes As Byte()
+        Dim dblTimeLimit As Double = 0.0
+        Try
+
+            strData = New String(SerialConfig.Encoding.GetChars(SerialConfig.Txbytes))
+            strData2 = assembleCRC16(strData)
+
+            bytes = SerialConfig.Txbytes
+
+
+            ' ReDim Preserve gives a new array two bytes longer. The CRC goes onto it, and every
+            ' retry resends the same frame.
+            ReDim Preserve bytes(bytes.Length + 1)
+            bytes(bytes.Length - 2) = Asc(strData2.Substring(0, 1))
+            bytes(bytes.Length - 1) = Asc(strData2.Substring(1, 1))
+
+
+            If SerialPort1.IsOpen = False Then SerialPort1.Open()
+
+            SerialPort1.ReceivedBytesThreshold = 1
+
+            'Loop to retry the specific amount of times 
+            'If unit doesn't respond
+            For bytCounter = 0 To SerialConfig.Retrys     ' Retry specific number of times
+                With SerialPort1
+                    ' Stale bytes from an earlier attempt would otherwise be counted in gstrRxd.
+                    .DiscardInBuffer()
+                    .DiscardOutBuffer()
+                End With
+                strData = New String(SerialConfig.Encoding.GetChars(bytes))
+
+                blnReceived = False
+                gstrRxd = ""
+                strReturn = ""
+
+                SerialPort1.Write(strData)
+
+                ' Waiting for the output buffer to drain makes the 1.25 s reply window start after
+                ' transmission.
+                Do Until SerialPort1.BytesToWrite = 0
+
+                Loop
+
+                ' Timer is seconds since midnight.
+                g_dblDelay = Microsoft.VisualBasic.DateAndTime.Timer + 1.25
+
+                ' blnReceived and gstrRxd are only cleared here. The loop keeps the UI message
+                ' pump running while it polls them.
+                Do
+                    Application.DoEvents()
+                Loop Until g_dblDelay < Microsoft.VisualBasic.DateAndTime.Timer Or blnReceived
+
+                ' A reply of any other length, including a partial one seen when blnReceived is
+                ' set, counts as a failed attempt.
+                If blnReceived = True And gstrRxd.Length = SerialConfig.BytesToRead Then
+
+                    strReturn = gstrRxd
+                    strData = assembleCRC16(strReturn.Substring(0, strReturn.Length - 2))
+                    'Verify data Integrity
+                    'Comparing CRC received in Message to CRC calculated over received Message
+                    If strData <> strReturn.Substring(strReturn.Length - 2, 2) Then
+
+                        'Add a delay before sending again
+                        dblTimeLimit = Microsoft.VisualBasic.DateAndTime.Timer + 0.1
+                        Do Until dblTimeLimit < Microsoft.VisualBasic.DateAndTime.Timer
+
+                        Loop
+                        Continue For
+                    Else
+
+                        strData = ""
+                        For c = 0 To strReturn.Length - 1
+                            ' Each byte becomes two hex digits, for example 10 gives "0A". Callers
+                            ' parse these pairs with Val("&h").
+                            strData = strData & Hex(CByte(Asc(strReturn.Substring(c, 1)))).PadLeft(2, "0")
+                        Next
+
+                        ' Drops 4 leading bytes (8 characters) and the 2 CRC bytes (4 characters).
+                        ' A 10-byte reply leaves 8 characters.
+                        strReturn = strData.Substring(8, strData.Length - 12)
+
+                        Exit For
+                    End If
+
+                Else
+
+
+                    'Add a delay before sending again
+                    dblTimeLimit = Microsoft.VisualBasic.DateAndTime.Timer + 0.1
+                    Do Until dblTimeLimit < Microsoft.VisualBasic.DateAndTime.Timer
+
+                    Loop
+
+                End If
+
+            Next
+
+            ' The message is suppressed during auto-detect.
+            If g_blnAutoDetect = False Then
+                ' The counter passes Retrys only when every attempt failed, because a success
+                ' leaves via Exit For.
+                If bytCounter > SerialConfig.Retrys Then
+                    If strReturn = "" Then
+                        strData = "No data receive from Unit ID " & SerialConfig.UnitID & Environment.NewLine
+                        strData = strData & "Verify COM Port and Unit ID then retry"
+                        MessageBox.Show(strData, "Serial Communication Error", MessageBoxButtons.OK)
+                    End If
+
+                End If
+            End If
+
+            RS232Communicate1 = strReturn
+
+        Catch e As Exception
+            If SerialPort1.IsOpen Then SerialPort1.Close()
+            blnException = True
+            MainError()
+            RS232Communicate1 = ""
+        End Try
+    End Function
+
+End Class
