@@ -81,9 +81,9 @@ Partial Public Class fclsFormMain
 				'If Network config write fails, return error
 				Select Case bytCount
 					Case 0
-						NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(7) & Chr(255) & "" & Chr(bytWcTime)
+						NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(7) & Chr(255) & Chr(16) & Chr(1) & vbNullChar & vbNullChar & Chr(1) & Chr(bytWcTime)
 					Case 1
-						NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(7) & Chr(255) & "" & Chr(bytModuleDataConfig)
+						NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(7) & Chr(255) & Chr(16) & Chr(1) & Chr(1) & vbNullChar & Chr(1) & Chr(bytModuleDataConfig)
 				End Select
 				NetworkConfig.readBytes = 11
 				NetworkConfig.Port = 502
@@ -115,7 +115,7 @@ Partial Public Class fclsFormMain
 				bytWcTime = (intWcTime And &HFF00) >> 8  'Use Wc time high byte
 				bytModuleDataConfig = intWcTime And &HFF 'Use Wc time low byte
 
-				NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(8) & Chr(255) & "" & Chr(bytWcTime) & Chr(bytModuleDataConfig)
+				NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(8) & Chr(255) & Chr(16) & Chr(1) & Chr(2) & vbNullChar & Chr(2) & Chr(bytWcTime) & Chr(bytModuleDataConfig)
 				NetworkConfig.readBytes = 11
 				NetworkConfig.Port = 502
 				strRxdata = cmd.TCPCommunicate(NetworkConfig)
@@ -302,7 +302,7 @@ Partial Public Class fclsFormMain
 			End If
 		End Try
 	End Sub
-	Private Sub mnuWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mnuWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWrite.Click
 		If SerialConfig.Protocol = "Ethernet" Then
 
 			WriteEthernet()
@@ -499,7 +499,7 @@ Partial Public Class fclsFormMain
 				' Send the network configuration
 
 				' Transmit string
-				NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(13) & Chr(255) & "" & _
+				NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(13) & Chr(255) & Chr(16) & Chr(2) & vbNullChar & vbNullChar & Chr(7) & _
 										  strWriteString
 
 				NetworkConfig.readBytes = 11
@@ -543,12 +543,24 @@ Partial Public Class fclsFormMain
 	End Function
 #End Region
 
-	Private Sub mnuRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mnuRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRefresh.Click, mnuRefresh1.Click
 		If SerialConfig.Protocol = "Ethernet" Then
 			EditIP()
 		ElseIf SerialConfig.Protocol = "Serial" Then
 			EditIP_Serial()
 		End If
+	End Sub
+
+	''' <summary>
+	''' The edit grid and its Write button take input only after a complete read of a module.
+	''' </summary>
+	Public Sub EnableModulesTab()
+		dgv_EthernetConfig.Enabled = True
+		mnuWrite.Enabled = True
+	End Sub
+	Public Sub DisableModulesTab()
+		dgv_EthernetConfig.Enabled = False
+		mnuWrite.Enabled = False
 	End Sub
 
 End Class

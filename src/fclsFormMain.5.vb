@@ -530,11 +530,11 @@ Partial Public Class fclsFormMain
         End Try
     End Sub
 
-    Private Sub lstUDPSearch_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstUDPSearch_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstUDPSearch.MouseDoubleClick
         If lstUDPSearch.SelectedItems.Count > 0 Then EditIP()
     End Sub
 
-    Private Sub mnuEdit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEdit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit1.Click
         EditIP()
 
     End Sub
@@ -568,7 +568,7 @@ Partial Public Class fclsFormMain
         End Try
     End Sub
 
-    Private Sub DataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub DataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgv_EthernetConfig.EditingControlShowing
         Try
             AddHandler e.Control.KeyPress, AddressOf dgv_EthernetConfig_KeyPress
         Catch ex As Exception
@@ -583,7 +583,7 @@ Partial Public Class fclsFormMain
         EditIP()
     End Sub
 
-    Private Sub mnuSearch1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSearch1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSearch1.Click
         UDPSearch()
 
     End Sub
@@ -592,7 +592,7 @@ Partial Public Class fclsFormMain
     ''' Any change of selection disables the modules tab until a new read enables it. Clearing the
     ''' selection also stops tmrTimer.
     ''' </summary>
-    Private Sub lstUDPSearch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstUDPSearch_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUDPSearch.SelectedIndexChanged
         Try
             If lstUDPSearch.SelectedItems.Count > 0 Then
                 mnuEdit1.Enabled = True
@@ -741,6 +741,124 @@ Partial Public Class fclsFormMain
             blnException = True
             MainError()
             RS232Communicate1 = ""
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Device Details and the edit grid with the rows that EditIP and WriteEthernet index, each
+    ''' named after the setting it holds, values empty.
+    ''' </summary>
+    Public Sub FillEthernetDetails()
+        FillDetails(New String() {"", "IP Address", "Subnet Mask", "Default Gateway", "Unit ID", "Firmware Version", "Wheel Compensation", "Wheel Compensation Time", "Allow Reset After Fault"}, _
+                    New String() {"", "IP Address", "Subnet Mask", "Default Gateway", "Unit ID", "Firmware Version", "Wheel Compensation", "Wheel Compensation Time", "Set Date/Time", "", "", "Allow Reset After Fault"}, 7)
+    End Sub
+
+    ''' <summary>
+    ''' The same for the serial layout, which EditIP_Serial and WriteSerial index.
+    ''' </summary>
+    Public Sub FilLEthernetDetailsSerial()
+        FillDetails(New String() {"", "Unit ID", "Firmware Version", "Wheel Compensation", "Wheel Compensation Time", "Allow Reset After Fault"}, _
+                    New String() {"", "Unit ID", "Firmware Version", "Wheel Compensation", "Wheel Compensation Time", "Set Date/Time", "", "", "Allow Reset After Fault"}, 4)
+    End Sub
+
+    Private Sub FillDetails(ByVal strItems() As String, ByVal strRows() As String, ByVal intTimeRow As Integer)
+        lstEthernetDetails.Items.Clear()
+        For Each strName As String In strItems
+            lstEthernetDetails.Items.Add(strName).SubItems.Add("")
+        Next
+        dgv_EthernetConfig.Rows.Clear()
+        For Each strName As String In strRows
+            dgv_EthernetConfig.Rows.Add(strName, "", "")
+        Next
+        dgv_EthernetConfig.Item(2, intTimeRow).Value = "Seconds"
+    End Sub
+
+    ''' <summary>
+    ''' Sends the search datagram to gstrSearchAddress on UDP port 30718 and lists each module
+    ''' that answers within a second, numbered, with the address its answer came from.
+    ''' </summary>
+    Public Sub UDPSearch()
+        Dim udp As New UdpClient(0)
+        Dim remote As IPEndPoint = Nothing
+        Dim bytReply() As Byte
+        Dim dblTimeLimit As Double
+        Try
+            txtProgress.Text = "Searching for modules..."
+            lstUDPSearch.Items.Clear()
+            udp.EnableBroadcast = True
+            udp.Send(New Byte() {0, 0, 0, &HF6}, 4, gstrSearchAddress, 30718)
+            dblTimeLimit = Microsoft.VisualBasic.DateAndTime.Timer + 1
+            Do While Microsoft.VisualBasic.DateAndTime.Timer < dblTimeLimit
+                Application.DoEvents()
+                If udp.Available > 0 Then
+                    bytReply = udp.Receive(remote)
+                    ' A module's answer starts 00 00 00 F7.
+                    If bytReply.Length >= 4 AndAlso bytReply(0) = 0 AndAlso bytReply(1) = 0 AndAlso bytReply(2) = 0 AndAlso bytReply(3) = &HF7 Then
+                        lstUDPSearch.Items.Add((lstUDPSearch.Items.Count + 1).ToString).SubItems.Add(remote.Address.ToString)
+                    End If
+                End If
+            Loop
+            txtProgress.Text = lstUDPSearch.Items.Count.ToString & " module(s) found"
+        Catch ex As Exception
+            MainError()
+        Finally
+            udp.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds what the port received to gstrRxd, and sets blnReceived once the
+    ''' SerialConfig.BytesToRead characters that RS232Communicate1 waits for are in. Runs on the
+    ''' port's own thread, so it touches no control.
+    ''' </summary>
+    Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
+        gstrRxd &= SerialPort1.ReadExisting()
+        If gstrRxd.Length >= SerialConfig.BytesToRead Then blnReceived = True
+    End Sub
+
+    ''' <summary>
+    ''' The Modbus CRC-16 (polynomial A001, start FFFF) of strData's bytes, as two characters, low
+    ''' byte first.
+    ''' </summary>
+    Public Function assembleCRC16(ByVal strData As String) As String
+        Dim intCRC As Integer = &HFFFF
+        For Each chrByte As Char In strData
+            intCRC = intCRC Xor Asc(chrByte)
+            For intBit As Integer = 1 To 8
+                If (intCRC And 1) = 1 Then
+                    intCRC = (intCRC >> 1) Xor &HA001
+                Else
+                    intCRC = intCRC >> 1
+                End If
+            Next
+        Next
+        Return Chr(intCRC And &HFF) & Chr(intCRC >> 8)
+    End Function
+
+    ''' <summary>
+    ''' Sends SerialConfig.Txbytes as they are on the 4-pin line to one sensor, with no header and
+    ''' no CRC, and waits up to 1.25 s for SerialConfig.BytesToRead characters. Returns what came,
+    ''' as it came: "" when the sensor does not answer. blnException is set when the port fails.
+    ''' </summary>
+    Public Function SerialCommunicate(ByVal SerialConfig As SerialConfig, ByRef blnException As Boolean) As String
+        Dim bytes() As Byte = SerialConfig.Txbytes
+        blnException = False
+        Try
+            If SerialPort1.IsOpen = False Then SerialPort1.Open()
+            SerialPort1.DiscardInBuffer()
+            blnReceived = False
+            gstrRxd = ""
+            SerialPort1.Write(bytes, 0, bytes.Length)
+            g_dblDelay = Microsoft.VisualBasic.DateAndTime.Timer + 1.25
+            Do
+                Application.DoEvents()
+            Loop Until g_dblDelay < Microsoft.VisualBasic.DateAndTime.Timer Or blnReceived
+            Return gstrRxd
+        Catch e As Exception
+            If SerialPort1.IsOpen Then SerialPort1.Close()
+            blnException = True
+            MainError()
+            Return ""
         End Try
     End Function
 

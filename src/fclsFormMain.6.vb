@@ -409,7 +409,7 @@ Finished:
     ''' Writes a new ID to the sensor addressed by txtIdNum. The progress box shows success only
     ''' when the reply confirms the new ID.
     ''' </summary>
-    Private Sub btnSendID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSendID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendID.Click
         Dim blnFlg As Boolean
         Dim txdrgsID(6) As Byte
         Dim strResponse As String = ""
@@ -529,6 +529,35 @@ Finished:
 
             System.Windows.Forms.Application.DoEvents()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows one value that SensorReadAll read: g is its index for the codes 0 to 5, AA, A5 and
+    ''' AD, and strData the two value bytes B1 B2. Values show in hex, as btnSendCoilData reads
+    ''' them back.
+    ''' </summary>
+    Public Sub FillSensorDetails(ByVal g As Integer, ByVal strData As String)
+        Dim strB1 As String = Hex(Asc(strData.Substring(0, 1))).PadLeft(2, "0"c)
+        Dim strB2 As String = Hex(Asc(strData.Substring(1, 1))).PadLeft(2, "0"c)
+        Select Case g
+            Case 0 To 3
+                ' Coil 1 +/-, coil 2 +/- threshold
+                Dim txtThresholds() As TextBox = {txtThreshold1P, txtThreshold1N, txtThreshold2P, txtThreshold2N}
+                txtThresholds(g).Text = strB2
+            Case 4
+                lblSensitivity.Text = strB1 & "/" & strB2
+            Case 5
+                ' Baseline of coil 1 / coil 2
+                lblBaseline.Text = strB1 & "/" & strB2
+            Case 6
+                lblAnalog1.Text = strB2
+                lblDiff1.Text = (Val("&h" & strB2) - Val("&h" & lblBaseline.Text.Substring(0, 2))).ToString("00")
+            Case 7
+                lblAnalog2.Text = strB2
+                lblDiff2.Text = (Val("&h" & strB2) - Val("&h" & lblBaseline.Text.Substring(3, 2))).ToString("00")
+            Case 8
+                lblCount.Text = strB1 & strB2
+        End Select
     End Sub
 
 End Class

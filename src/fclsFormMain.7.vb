@@ -8,7 +8,7 @@ Partial Public Class fclsFormMain
 
 #Region "Wheel Sensor Control Panel events"
 
-    Private Sub btnSendCoilData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSendCoilData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendCoilData.Click
 
         Dim g_blnSerialError As Boolean
         Dim Txbytes(6), RxD2(5) As Byte
@@ -500,7 +500,7 @@ exitcoil:
         End Try
     End Sub
 
-    Private Sub tsb_ScanDiagnose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsb_ScanDiagnose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsb_ScanDiagnose.Click, tsb_SensorsScanAll.Click
         Dim obj As ToolStripItem
         Try
             obj = sender
@@ -535,5 +535,119 @@ exitcoil:
     End Sub
 
 #End Region
+
+    Private Sub btnReadCoilData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadCoilData.Click
+        If txtIdNum.Text = "" Then
+            MessageBox.Show("Sensor ID Number Required" + Environment.NewLine + "Input Sensor ID Number and retry", "Missing Sensor ID", MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        Try
+            ' With Monitor checked the read goes on until Stop; SensorReadAll gives the buttons back.
+            g_blnLoopControl = chkSensorMonitor.Checked
+            DisableWheelSensorButtons()
+            SensorReadAll(txtIdNum.Text)
+        Catch ex As Exception
+            EnableWheelSensorButtons()
+            MainError()
+        End Try
+    End Sub
+
+    Private Sub btnReadID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadID.Click
+        ' frmReadSingle asks that only one sensor be connected, then reads through ID 153 (&H99).
+        If g_DontShow = False Then
+            frmReadSingle.Show()
+        Else
+            ReadSingle(153)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Asks the sensor at bytIDnum for its ID, as SensorAutoDetect asks, and shows the ID it
+    ''' answers in txtIdNum.
+    ''' </summary>
+    Public Sub ReadSingle(ByVal bytIDnum As Byte)
+        Dim blnFlg As Boolean
+        Dim strResp As String = ""
+        Dim strRx As String = ""
+        Dim i As Integer
+        Try
+            txtProgress.Text = "Reading Sensor ID"
+            If SerialConfig.Protocol = "Serial" Then
+                If WheelSensorSerialConfig() = False Then Exit Sub
+                If SerialConfig.LineType = "4Pin" Then
+                    SerialConfig.Txbytes = New Byte() {&H2, bytIDnum, &HD5, &H3}
+                    SerialConfig.BytesToRead = 4
+                    strRx = SerialCommunicate(SerialConfig, blnFlg)
+                Else
+                    SerialConfig.Txbytes = New Byte() {SerialConfig.UnitID, 5, &H2, bytIDnum, &HD5, &H3}
+                    SerialConfig.BytesToRead = 10
+                    strResp = RS232Communicate1(SerialConfig, blnFlg)
+                End If
+            ElseIf SerialConfig.Protocol = "Ethernet" Then
+                NetworkConfig.readBytes = 14
+                NetworkConfig.Port = 502
+                NetworkConfig.formatstring = True
+                NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(6) & Chr(255) & Chr(5) & Chr(2) & Chr(bytIDnum) & Chr(&HD5) & Chr(3)
+                strResp = New EthernetCom().TCPCommunicate(NetworkConfig)
+            End If
+            ' The RJ45 line and Ethernet answer in hex, two characters a byte.
+            For i = 0 To strResp.Length - 2 Step 2
+                strRx &= Chr(CByte(Val("&h" & strResp.Substring(i, 2))))
+            Next
+            If strRx.Length = 4 AndAlso strRx.Substring(0, 1) = Chr(&HD5) AndAlso strRx.Substring(3, 1) = Chr(3) Then
+                txtIdNum.Text = Asc(strRx.Substring(2, 1)).ToString("00")
+                txtProgress.Text = "Sensor ID " & txtIdNum.Text & " read"
+            Else
+                txtProgress.Text = "Error: Sensor ID not read"
+            End If
+        Catch ex As Exception
+            txtProgress.Text = "Error: Sensor ID not read"
+        Finally
+            If SerialPort1.IsOpen Then SerialPort1.Close()
+        End Try
+    End Sub
+
+    Private Sub btnStopAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStopAll.Click
+        ' The running loop sees this at its next check and ends.
+        g_blnLoopControl = False
+    End Sub
+
+    ''' <summary>
+    ''' The serial parameter check for the wheel sensor jobs, then SerialPort1 made ready for the
+    ''' chosen line: the sensor's own rate on the 4-pin line, 19200 baud through the module on
+    ''' RJ45. False, with a message, while no port type is chosen.
+    ''' </summary>
+    Public Function WheelSensorSerialConfig() As Boolean
+        Dim objSerialCom As New SerialCom
+        If objSerialCom.CheckSerialParameters(SerialConfig) = False Then Return False
+        If SerialConfig.LineType = "4Pin" Then
+            SerialPort1.BaudRate = SerialConfig.Baud
+        ElseIf SerialConfig.LineType = "RJ45" Then
+            SerialPort1.BaudRate = 19200
+        Else
+            MessageBox.Show("No Port Type selected" & Environment.NewLine & "Select 4 Pin or RJ45 under Port Type and retry", "Serial Communication Error", MessageBoxButtons.OK)
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The Wheel Sensor tab's buttons, off while one of its jobs runs.
+    ''' </summary>
+    Public Sub EnableWheelSensorButtons()
+        SetWheelSensorButtons(True)
+    End Sub
+    Public Sub DisableWheelSensorButtons()
+        SetWheelSensorButtons(False)
+    End Sub
+    Private Sub SetWheelSensorButtons(ByVal blnEnabled As Boolean)
+        tsb_SensorsScanAll.Enabled = blnEnabled
+        tsb_ScanDiagnose.Enabled = blnEnabled
+        mnubtnPortType.Enabled = blnEnabled
+        btnReadCoilData.Enabled = blnEnabled
+        btnSendCoilData.Enabled = blnEnabled
+        btnReadID.Enabled = blnEnabled
+        btnSendID.Enabled = blnEnabled
+    End Sub
 
 End Class

@@ -241,7 +241,7 @@ Partial Public Class fclsFormMain
     ''' close the workbook without saving. Errors outside it, such as Excel not being creatable,
     ''' lead to the offer of a tab-delimited export instead.
     ''' </summary>
-    Private Sub tsdd_toCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsdd_toCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsdd_toCSV.Click
         Dim intCounter As Integer
         Dim lviItem As ListViewItem
         Dim strOutput As String = ""
@@ -327,13 +327,13 @@ Partial Public Class fclsFormMain
             dlgSaveFile.FileName = ""
         End Try
     End Sub
-    Private Sub tsdd_toText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsdd_toText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsdd_toText.Click
         WriteToTabFile()
     End Sub
-    Private Sub btnStopAll_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnStopAll_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStopAll.MouseEnter
         btnStopAll.Focus()
     End Sub
-    Private Sub lblClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblClear.Click
         txtReadConfig.Text = ""
     End Sub
     'This will update the gui to show that the protocol has been changed to ethernet
@@ -363,7 +363,7 @@ Partial Public Class fclsFormMain
         End Try
 
     End Sub
-    Private Sub mnuProto_Ethernet_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuProto_Ethernet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuProto_Ethernet.Click
         EthernetSelected()
     End Sub
     'This will update the gui to show that the protorocl has been changed to serial
@@ -391,10 +391,10 @@ Partial Public Class fclsFormMain
             FilLEthernetDetailsSerial()
         End Try
     End Sub
-    Private Sub mnuProto_Serial_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuProto_Serial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuProto_Serial.Click
         SerialSelected()
     End Sub
-    Private Sub mmnu4Pin_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mmnu4Pin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu4Pin1.Click
         'change line type to 4 Pin
         mnu4Pin1.Checked = True
         mnuRJ451.Checked = False
@@ -403,14 +403,14 @@ Partial Public Class fclsFormMain
         Me.SerialConfig.LineType = "4Pin"
         WriteINI()
     End Sub
-    Private Sub mnuRJ45_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuRJ45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRJ451.Click
         'change line type to RJ45
         mnuRJ451.Checked = True
         mnu4Pin1.Checked = False
         Me.SerialConfig.LineType = "RJ45"
         WriteINI()
     End Sub
-    Private Sub cmbUnitID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbUnitID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbUnitID.SelectedIndexChanged
         'change unit ID to selected
         Try
             ' CByte throws on text that is not numeric or is above 255. The exception is
@@ -421,7 +421,7 @@ Partial Public Class fclsFormMain
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub tsbReadModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbReadModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbReadModule.Click
         EditIP_Serial()
     End Sub
     Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -431,11 +431,87 @@ Partial Public Class fclsFormMain
             SerialPort1.DtrEnable = True
         End If
     End Sub
-    Private Sub mnuSupportSite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSupportSite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSupportSite.Click
         Try
             System.Diagnostics.Process.Start("http://www.support.example/MM4Z Module Programmer")
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Where the module search is sent, as WriteINI stores it. 255.255.255.255 reaches every module
+    ''' of the local network.
+    ''' </summary>
+    Public gstrSearchAddress As String
+
+    Private Sub fclsFormMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim strSettings As New Dictionary(Of String, String) From {{"Protocol", "Ethernet"}, {"LineType", ""}, {"UnitID", "1"}, {"Port", ""}, {"SearchAddress", "255.255.255.255"}}
+        ' Chr and Asc go by the ANSI code page, so with its encoding the frames that
+        ' RS232Communicate1 builds as strings go out byte for byte.
+        SerialConfig = New SerialConfig
+        SerialConfig.Encoding = System.Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.ANSICodePage)
+        SerialPort1.Encoding = SerialConfig.Encoding
+        SerialConfig.SerialPort = SerialPort1
+        SerialConfig.Baud = SerialPort1.BaudRate
+        SerialConfig.Retrys = 1
+        NetworkConfig = New NetworkConfig
+        FillZones()
+        Me.Text &= My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
+
+        ' What WriteINI stored, a "name=value" line each, in the folder of this program's file
+        g_AppFolder = Path.GetDirectoryName(GetType(fclsFormMain).Assembly.Location)
+        If File.Exists(Path.Combine(g_AppFolder, "MM4ZProgrammer.ini")) Then
+            For Each strLine As String In File.ReadAllLines(Path.Combine(g_AppFolder, "MM4ZProgrammer.ini"))
+                If strLine.Contains("=") Then strSettings(strLine.Substring(0, strLine.IndexOf("="))) = strLine.Substring(strLine.IndexOf("=") + 1)
+            Next
+        End If
+        gstrSearchAddress = strSettings("SearchAddress")
+        SerialConfig.Port = strSettings("Port")
+        mnuCOM.Text = "COM Port: " & SerialConfig.Port
+        SerialConfig.UnitID = strSettings("UnitID")
+        cmbUnitID.Text = SerialConfig.UnitID
+        If strSettings("LineType") = "4Pin" Then mmnu4Pin_Click(Me, e)
+        If strSettings("LineType") = "RJ45" Then mnuRJ45_Click(Me, e)
+        If strSettings("Protocol") = "Serial" Then
+            SerialSelected()
+        Else
+            EthernetSelected()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Stores the protocol, port type, unit ID, COM port and search address in
+    ''' MM4ZProgrammer.ini in the program's folder, where Load reads them back.
+    ''' </summary>
+    Public Sub WriteINI()
+        Try
+            File.WriteAllLines(Path.Combine(g_AppFolder, "MM4ZProgrammer.ini"), New String() {"[MM4Z Module Programmer]", _
+                "Protocol=" & SerialConfig.Protocol, "LineType=" & SerialConfig.LineType, "UnitID=" & SerialConfig.UnitID, _
+                "Port=" & SerialConfig.Port, "SearchAddress=" & gstrSearchAddress})
+        Catch ex As Exception
+            MainError()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the error that the calling Catch caught, which Visual Basic keeps in Err.
+    ''' </summary>
+    Public Sub MainError()
+        MessageBox.Show(Err.Description, "Error " & Err.Number, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Sub
+
+    Private Sub mnuCOM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCOM.Click
+        Dim strPort As String
+        strPort = InputBox("COM Port" & Environment.NewLine & "Found: " & String.Join(", ", System.IO.Ports.SerialPort.GetPortNames()), "COM Port", SerialConfig.Port)
+        If strPort <> "" Then
+            SerialConfig.Port = strPort
+            mnuCOM.Text = "COM Port: " & strPort
+            WriteINI()
+        End If
+    End Sub
+
+    Private Sub tsdd_toCSVFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsdd_toCSVFile.Click
+        WriteToCSVFile()
     End Sub
 
 End Class

@@ -20,6 +20,7 @@ Partial Class fclsFormMain
         Me.mnuOpen = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSave = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuEthernet = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuComSetup = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSerial = New System.Windows.Forms.ToolStripMenuItem
@@ -146,6 +147,7 @@ Partial Class fclsFormMain
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton
         Me.tsdd_toCSV = New System.Windows.Forms.ToolStripMenuItem
         Me.tsdd_toText = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsdd_toCSVFile = New System.Windows.Forms.ToolStripMenuItem
         Me.lstEventLog = New System.Windows.Forms.ListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
@@ -342,7 +344,7 @@ Partial Class fclsFormMain
         '
         'mnuFile
         '
-        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOpen, Me.mnuSave, Me.mnuExit})
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOpen, Me.mnuSave, Me.mnuPrint, Me.mnuExit})
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Size = New System.Drawing.Size(37, 20)
         Me.mnuFile.Text = "File"
@@ -358,6 +360,12 @@ Partial Class fclsFormMain
         Me.mnuSave.Name = "mnuSave"
         Me.mnuSave.Size = New System.Drawing.Size(109, 22)
         Me.mnuSave.Text = "Save.."
+        '
+        'mnuPrint
+        '
+        Me.mnuPrint.Name = "mnuPrint"
+        Me.mnuPrint.Size = New System.Drawing.Size(109, 22)
+        Me.mnuPrint.Text = "Print.."
         '
         'mnuExit
         '
@@ -449,7 +457,6 @@ Partial Class fclsFormMain
         Me.SerialPort1.DtrEnable = True
         Me.SerialPort1.PortName = "COM3"
         Me.SerialPort1.ReadBufferSize = 256
-        Me.SerialPort1.ReceivedBytesThreshold = 256
         Me.SerialPort1.RtsEnable = True
         Me.SerialPort1.WriteBufferSize = 256
         '
@@ -1539,7 +1546,6 @@ Partial Class fclsFormMain
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.dgv_MonitorTracking.RowsDefaultCellStyle = DataGridViewCellStyle11
         Me.dgv_MonitorTracking.ScrollBars = System.Windows.Forms.ScrollBars.None
-        Me.dgv_MonitorTracking.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         Me.dgv_MonitorTracking.ShowCellErrors = False
         Me.dgv_MonitorTracking.ShowEditingIcon = False
         Me.dgv_MonitorTracking.ShowRowErrors = False
@@ -1626,6 +1632,7 @@ Partial Class fclsFormMain
         Me.DataGridViewTextBoxColumn8.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DataGridViewTextBoxColumn8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.DataGridViewTextBoxColumn8.Width = 103
+        Me.dgv_MonitorTracking.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         '
         'TabPage2
         '
@@ -1661,7 +1668,7 @@ Partial Class fclsFormMain
         '
         'ToolStripDropDownButton1
         '
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsdd_toCSV, Me.tsdd_toText})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsdd_toCSV, Me.tsdd_toCSVFile, Me.tsdd_toText})
         Me.ToolStripDropDownButton1.Font = New System.Drawing.Font("Arial", 10.0!)
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -1674,6 +1681,12 @@ Partial Class fclsFormMain
         Me.tsdd_toCSV.Name = "tsdd_toCSV"
         Me.tsdd_toCSV.Size = New System.Drawing.Size(136, 22)
         Me.tsdd_toCSV.Text = "To Excel.."
+        '
+        'tsdd_toCSVFile
+        '
+        Me.tsdd_toCSVFile.Name = "tsdd_toCSVFile"
+        Me.tsdd_toCSVFile.Size = New System.Drawing.Size(136, 22)
+        Me.tsdd_toCSVFile.Text = "To CSV.."
         '
         'tsdd_toText
         '

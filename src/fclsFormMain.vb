@@ -38,6 +38,7 @@ Partial Public Class fclsFormMain
     Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuOpen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents docPrinter As System.Drawing.Printing.PrintDocument
     Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
@@ -242,6 +243,7 @@ Partial Public Class fclsFormMain
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents tsdd_toCSV As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsdd_toText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsdd_toCSVFile As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' Declared next to lblClear and lblCount. Each label's text is set only where code assigns it.
     ''' </summary>

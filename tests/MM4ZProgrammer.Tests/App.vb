@@ -1,0 +1,96 @@
+Imports System.IO
+Imports System.Threading
+Imports MM4ZProgrammer
+
+''' <summary>
+''' Starts the program once for all tests, as My.MyApplication starts it, on a thread of its own,
+''' and runs the tests' steps on that thread. Dialogs that a step opens are answered from here.
+''' </summary>
+Public Module App
+    Public ReadOnly IniFile As String = Path.Combine(Path.GetDirectoryName(GetType(fclsFormMain).Assembly.Location), "MM4ZProgrammer.ini")
+    Public Form As fclsFormMain
+    Public StartedTitle As String
+
+    ''' <summary>
+    ''' The settings the program starts with: those that WriteINI stores, the search pointed at
+    ''' loopback.
+    ''' </summary>
+    Public Sub WriteSettings(ByVal strProtocol As String)
+        File.WriteAllLines(IniFile, {"Protocol=" & strProtocol, "LineType=RJ45", "UnitID=7", "Port=", "SearchAddress=127.255.255.255"})
+    End Sub
+
+    Public Sub Start()
+        If Form IsNot Nothing Then Return
+        Dim started As New ManualResetEvent(False)
+        WriteSettings("Serial")
+        Dim ui As New Thread(Sub()
+                                 Dim onIdle As EventHandler = Nothing
+                                 onIdle = Sub()
+                                              RemoveHandler Application.Idle, onIdle
+                                              Form = Application.OpenForms.OfType(Of fclsFormMain)().First()
+                                              StartedTitle = Form.Text
+                                              started.Set()
+                                          End Sub
+                                 AddHandler Application.Idle, onIdle
+                                 Dim app As New MM4ZProgrammer.My.MyApplication()
+                                 app.Run(New String() {})
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        If Not started.WaitOne(60000) Then Throw New TimeoutException("the program did not start")
+    End Sub
+
+    ''' <summary>Runs a step on the program's thread.</summary>
+    Public Sub Ui(ByVal action As Action)
+        Start()
+        Form.Invoke(action)
+    End Sub
+
+    Public Function Ui(Of T)(ByVal action As Func(Of T)) As T
+        Start()
+        Return CType(Form.Invoke(action), T)
+    End Function
+
+    ''' <summary>
+    ''' Runs a step on the program's thread and answers the dialogs it opens, one answer each in
+    ''' turn: a button's text, or for a file dialog the file's path. Returns the dialogs' texts.
+    ''' </summary>
+    Public Function Answering(ByVal action As Action, ByVal ParamArray answers() As String) As List(Of String)
+        Start()
+        Dim seen As New List(Of String)
+        Dim result As IAsyncResult = Form.BeginInvoke(action)
+        Dim deadline As Date = Now.AddSeconds(60)
+        Do Until result.IsCompleted
+            Thread.Sleep(50)
+            Form.Invoke(Sub()
+                            Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot Form AndAlso f.Visible AndAlso f.Modal)
+                            If dialog Is Nothing Then Return
+                            seen.Add(dialog.Text & ": " & String.Join(" ", AllControls(dialog).OfType(Of Label)().Select(Function(l) l.Text)))
+                            Answer(dialog, If(seen.Count <= answers.Length, answers(seen.Count - 1), "Cancel"))
+                        End Sub)
+            If Now > deadline Then Throw New TimeoutException("the step did not end")
+        Loop
+        Form.EndInvoke(result)
+        Return seen
+    End Function
+
+    Private Sub Answer(ByVal dialog As Form, ByVal answer As String)
+        Dim controls As List(Of Control) = AllControls(dialog)
+        If answer.Contains("/") Then
+            ' A file dialog: its second combo box holds the file name.
+            controls.OfType(Of ComboBox)().ElementAt(1).Text = answer
+            answer = If(dialog.Text = "Open", "Open", "Save")
+        End If
+        controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick()
+    End Sub
+
+    Public Function AllControls(ByVal parent As Control) As List(Of Control)
+        Dim result As New List(Of Control)
+        For Each child As Control In parent.Controls
+            result.Add(child)
+            result.AddRange(AllControls(child))
+        Next
+        Return result
+    End Function
+End Module
