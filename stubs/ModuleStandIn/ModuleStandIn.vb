@@ -131,6 +131,7 @@ Public Class StandIn
 
     Private Sub Listen(ByVal m As StandInModule, ByVal intPort As Integer)
         Dim listener As New TcpListener(m.Address, intPort)
+        listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         listener.Start()
         _Listeners.Add(listener)
         Run(Sub()
@@ -229,10 +230,10 @@ Public Class StandIn
                     data = {&HFE}
                 Else
                     Select Case pdu(1) * 256 + pdu(2)
-                        Case &H100 : m.UnitID = pdu(6)
-                        Case &H101 : m.Flags = pdu(6)
-                        Case &H102 : m.CompensationTime = pdu(6) * 256 + pdu(7)
-                        Case &H200 : m.DateTime = pdu.Skip(6).ToArray()
+                        Case &H100 : m.UnitID = pdu(5)
+                        Case &H101 : m.Flags = pdu(5)
+                        Case &H102 : m.CompensationTime = pdu(5) * 256 + pdu(6)
+                        Case &H200 : m.DateTime = pdu.Skip(5).ToArray()
                     End Select
                     data = {1}
                 End If

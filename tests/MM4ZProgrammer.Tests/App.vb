@@ -66,8 +66,10 @@ Public Module App
             Form.Invoke(Sub()
                             Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot Form AndAlso f.Visible AndAlso f.Modal)
                             If dialog Is Nothing Then Return
-                            seen.Add(dialog.Text & ": " & String.Join(" ", AllControls(dialog).OfType(Of Label)().Select(Function(l) l.Text)))
-                            Answer(dialog, If(seen.Count <= answers.Length, answers(seen.Count - 1), "Cancel"))
+                            ' A message box draws its text itself: Mono keeps it in msgbox_text.
+                            Dim message As Reflection.FieldInfo = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                            seen.Add(dialog.Text & ": " & If(message Is Nothing, "", CStr(message.GetValue(dialog))))
+                            Answer(dialog, If(seen.Count <= answers.Length, answers(seen.Count - 1), "OK"))
                         End Sub)
             If Now > deadline Then Throw New TimeoutException("the step did not end")
         Loop
@@ -82,7 +84,9 @@ Public Module App
             controls.OfType(Of ComboBox)().ElementAt(1).Text = answer
             answer = If(dialog.Text = "Open", "Open", "Save")
         End If
-        controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick()
+        Dim button As Button = controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = answer)
+        If button Is Nothing Then Throw New InvalidOperationException("no " & answer & " on " & dialog.Text & ": " & String.Join(" ", controls.Select(Function(c) c.Text)))
+        button.PerformClick()
     End Sub
 
     Public Function AllControls(ByVal parent As Control) As List(Of Control)

@@ -1,0 +1,279 @@
+Imports System.IO
+Imports MM4ZProgrammer
+
+''' <summary>
+''' The Ethernet jobs, each run from the program's own controls against the module stand-in,
+''' which plays the modules of modules.txt afresh for each test.
+''' </summary>
+Public Class ModuleTests
+    Implements IDisposable
+
+    Private ReadOnly StandIn As ModuleStandIn.StandIn
+
+    Public Sub New()
+        StandIn = ModuleStandIn.StandIn.Start(Path.Combine(Path.GetDirectoryName(GetType(ModuleTests).Assembly.Location), "modules.txt"))
+        Ui(Sub() Form.mnuProto_Ethernet.PerformClick())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub() Form.btnStopAll.PerformClick())
+        StandIn.Stop()
+    End Sub
+
+    Private Function Detail(ByVal intItem As Integer) As String
+        Return Ui(Function() Form.lstEthernetDetails.Items(intItem).SubItems(1).Text)
+    End Function
+
+    ''' <summary>Searches, then selects the module at strAddress and reads it with Edit.</summary>
+    Private Function ReadModule(ByVal strAddress As String) As List(Of String)
+        Return Answering(Sub()
+                             Form.TabControl1.SelectedTab = Form.TabPage4
+                             Form.mnuSearch1.PerformClick()
+                             Form.lstUDPSearch.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = strAddress).Selected = True
+                             Form.mnuEdit1.PerformClick()
+                         End Sub)
+    End Function
+
+    ''' <summary>The tab of the program's window that the user goes to.</summary>
+    Private Sub Go(ByVal page As Func(Of TabPage))
+        Ui(Sub() Form.TabControl1.SelectedTab = page())
+    End Sub
+
+    Private Function SensorIDs() As String()
+        Return Ui(Function() Form.dgv_SensorID.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub SearchListsEveryModule()
+        Answering(Sub() Form.mnuSearch1.PerformClick())
+        Assert.Equal({"127.0.0.1", "127.0.0.2", "127.0.0.3"}, Ui(Function() Form.lstUDPSearch.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).OrderBy(Function(s) s).ToArray()))
+    End Sub
+
+    <Fact>
+    Public Sub EditReadsTheSelectedModule()
+        Assert.Empty(ReadModule("127.0.0.1"))
+        Assert.Equal("127.0.0.1", Detail(1))
+        Assert.Equal("255.255.255.0", Detail(2))
+        Assert.Equal("127.0.0.254", Detail(3))
+        Assert.Equal("01", Detail(4))
+        Assert.Equal("1.19 / 2.0", Detail(5))
+        Assert.Equal("Enabled", Detail(6))
+        Assert.Equal("30 Sec.", Detail(7))
+        Assert.Equal("Enabled", Detail(8))
+        Assert.True(Ui(Function() Form.mnuWrite.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub EditWithNoModuleSelectedReadsNothing()
+        Answering(Sub() Form.mnuSearch1.PerformClick())
+        Assert.Empty(Answering(Sub() Form.EditIP()))
+        Assert.Equal("", Detail(1))
+    End Sub
+
+    <Fact>
+    Public Sub WriteReachesTheModuleAndReadsBack()
+        ReadModule("127.0.0.1")
+        Dim dialogs As List(Of String) = Answering(Sub()
+                                                       Form.dgv_EthernetConfig.Item(1, 1).Value = "127.0.0.9"
+                                                       Form.dgv_EthernetConfig.Item(1, 2).Value = "255.255.0.0"
+                                                       Form.dgv_EthernetConfig.Item(1, 3).Value = "127.0.0.10"
+                                                       Form.dgv_EthernetConfig.Item(1, 4).Value = "09"
+                                                       Form.dgv_EthernetConfig.Item(1, 6).Value = "Enabled only for -1 count"
+                                                       Form.dgv_EthernetConfig.Item(1, 7).Value = "45"
+                                                       Form.dgv_EthernetConfig.Item(1, 8).Value = True
+                                                       Form.dgv_EthernetConfig.Item(1, 11).Value = "Disabled"
+                                                       Form.mnuWrite.PerformClick()
+                                                   End Sub)
+        Assert.Empty(dialogs)
+        Assert.Equal("Module Configuration change successful", Ui(Function() Form.txtProgress.Text))
+        Assert.Equal(Now.ToString("yy"), StandIn.Modules(0).DateTime(6).ToString("X2"))
+        Answering(Sub() Form.mnuRefresh.PerformClick())
+        Assert.Equal("127.0.0.9", Detail(1))
+        Assert.Equal("255.255.0.0", Detail(2))
+        Assert.Equal("127.0.0.10", Detail(3))
+        Assert.Equal("09", Detail(4))
+        Assert.Equal("Enabled only for -1 count", Detail(6))
+        Assert.Equal("45 Sec.", Detail(7))
+        Assert.Equal("Disabled", Detail(8))
+    End Sub
+
+    <Fact>
+    Public Sub WriteIsRefusedInRunModeAndForABadAddress()
+        ReadModule("127.0.0.2")
+        Dim dialogs As List(Of String) = Answering(Sub() Form.mnuWrite.PerformClick(), "OK")
+        Assert.Contains("Run Mode", Assert.Single(dialogs))
+        Assert.Equal(2, StandIn.Modules(1).UnitID)
+        dialogs = Answering(Sub()
+                                Form.dgv_EthernetConfig.Item(1, 1).Value = "127.0.0.300"
+                                Form.mnuWrite.PerformClick()
+                            End Sub, "OK")
+        Assert.Contains("IP Address Not in proper format", Assert.Single(dialogs))
+    End Sub
+
+    <Fact>
+    Public Sub AutoDetectListsTheSensors()
+        ReadModule("127.0.0.1")
+        Go(Function() Form.TabPage7)
+        Assert.Empty(Answering(Sub() Form.tsb_SensorsScanAll.PerformClick()))
+        Assert.Equal({"05", "06", "12"}, SensorIDs())
+    End Sub
+
+    <Fact>
+    Public Sub ScanDiagnosePassesAndFailsEachSensor()
+        ReadModule("127.0.0.1")
+        Go(Function() Form.TabPage7)
+        Assert.Empty(Answering(Sub() Form.tsb_ScanDiagnose.PerformClick()))
+        Dim rows As String()() = Ui(Function() Form.dgv_SensorScan.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray()).ToArray())
+        Assert.Equal(3, rows.Length)
+        Assert.Equal({"05", "05/08", "B5", "05/08", "B7", "2B/2A", "B6/B4", "Passed"}, rows(0))
+        Assert.Equal("Failed", rows(1)(7))
+        Assert.Equal("Passed", rows(2)(7))
+    End Sub
+
+    <Fact>
+    Public Sub StopEndsAScanBeforeItIsThrough()
+        ReadModule("127.0.0.1")
+        Go(Function() Form.TabPage7)
+        Ui(Sub()
+               AddHandler Form.dgv_SensorID.RowsAdded, AddressOf StopNow
+               AddHandler Form.dgv_SensorScan.RowsAdded, AddressOf StopNow
+           End Sub)
+        Answering(Sub() Form.tsb_SensorsScanAll.PerformClick())
+        Assert.Equal({"05"}, SensorIDs())
+        Answering(Sub() Form.tsb_ScanDiagnose.PerformClick())
+        Assert.Equal(1, Ui(Function() Form.dgv_SensorScan.RowCount))
+        Ui(Sub()
+               RemoveHandler Form.dgv_SensorID.RowsAdded, AddressOf StopNow
+               RemoveHandler Form.dgv_SensorScan.RowsAdded, AddressOf StopNow
+           End Sub)
+    End Sub
+
+    Private Sub StopNow(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs)
+        Form.btnStopAll.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ReadCoilShowsTheSensorAndMonitorsUntilStop()
+        ReadModule("127.0.0.1")
+        Go(Function() Form.TabPage7)
+        Assert.Contains("Sensor ID Number Required", Assert.Single(Answering(Sub()
+                                                                                   Form.txtIdNum.Text = ""
+                                                                                   Form.btnReadCoilData.PerformClick()
+                                                                               End Sub, "OK")))
+        Assert.Empty(Answering(Sub()
+                                   Form.txtIdNum.Text = "5"
+                                   Form.chkSensorMonitor.Checked = False
+                                   Form.btnReadCoilData.PerformClick()
+                               End Sub))
+        Assert.Equal({"05", "08", "05", "08", "2A/2B", "B4/B6", "B5", "B7", "01", "01", "0010"}, Ui(Function() {Form.txtThreshold1P.Text, Form.txtThreshold1N.Text, Form.txtThreshold2P.Text, Form.txtThreshold2N.Text, Form.lblSensitivity.Text, Form.lblBaseline.Text, Form.lblAnalog1.Text, Form.lblAnalog2.Text, Form.lblDiff1.Text, Form.lblDiff2.Text, Form.lblCount.Text}))
+        ' With Monitor the reads go on: a changed analog value shows, then Stop ends them.
+        Dim reading As IAsyncResult = Nothing
+        Ui(Sub()
+               Form.chkSensorMonitor.Checked = True
+               reading = Form.BeginInvoke(New Action(Sub() Form.btnReadCoilData.PerformClick()))
+           End Sub)
+        SyncLock StandIn.Modules(0)
+            StandIn.Modules(0).Sensors(5)(&HAA) = {0, &HB0}
+        End SyncLock
+        Dim deadline As Date = Now.AddSeconds(20)
+        Do Until Ui(Function() Form.lblAnalog1.Text) = "B0" Or Now > deadline
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.Equal("-04", Ui(Function() Form.lblDiff1.Text))
+        Ui(Sub() Form.btnStopAll.PerformClick())
+        Form.EndInvoke(reading)
+        Assert.True(Ui(Function() Form.btnReadCoilData.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub ReadCoilWhileTheZoneIsOccupiedReadsOnlyAnalogAndCount()
+        ReadModule("127.0.0.2")
+        Go(Function() Form.TabPage7)
+        Dim dialogs As List(Of String) = Answering(Sub()
+                                                       Form.txtThreshold1P.Text = "77"
+                                                       Form.txtIdNum.Text = "8"
+                                                       Form.chkSensorMonitor.Checked = False
+                                                       Form.btnReadCoilData.PerformClick()
+                                                   End Sub, "OK")
+        Assert.Contains("Threshold Values will not be updated", Assert.Single(dialogs))
+        Assert.Equal("77", Ui(Function() Form.txtThreshold1P.Text))
+        Assert.Equal("C8", Ui(Function() Form.lblAnalog1.Text))
+    End Sub
+
+    <Fact>
+    Public Sub SendCoilWritesTheSensor()
+        ReadModule("127.0.0.1")
+        Go(Function() Form.TabPage7)
+        Answering(Sub()
+                      Form.txtIdNum.Text = "12"
+                      Form.txtThreshold1P.Text = "0A"
+                      Form.txtThreshold1N.Text = "0B"
+                      Form.txtThreshold2P.Text = "0C"
+                      Form.txtThreshold2N.Text = "0D"
+                      Form.lblSensitivity.Text = "31/32"
+                      Form.btnSendCoilData.PerformClick()
+                  End Sub)
+        Assert.Equal("Write Coil Data successful", Ui(Function() Form.txtProgress.Text))
+        Answering(Sub()
+                      Form.txtThreshold1P.Text = ""
+                      Form.lblSensitivity.Text = ""
+                      Form.chkSensorMonitor.Checked = False
+                      Form.btnReadCoilData.PerformClick()
+                  End Sub)
+        Assert.Equal({"0A", "0B", "0C", "0D", "31/32"}, Ui(Function() {Form.txtThreshold1P.Text, Form.txtThreshold1N.Text, Form.txtThreshold2P.Text, Form.txtThreshold2N.Text, Form.lblSensitivity.Text}))
+    End Sub
+
+    <Fact>
+    Public Sub ReadIDReadsTheSingleSensorAndSendIDChangesIt()
+        ReadModule("127.0.0.3")
+        Go(Function() Form.TabPage7)
+        Ui(Sub()
+               Form.g_DontShow = False
+               Form.txtIdNum.Text = ""
+               Form.btnReadID.PerformClick()
+           End Sub)
+        Ui(Sub()
+               Global.MM4ZProgrammer.My.MyProject.Forms.frmReadSingle.chkDontShow.Checked = True
+               Global.MM4ZProgrammer.My.MyProject.Forms.frmReadSingle.btnOk.PerformClick()
+           End Sub)
+        Assert.Equal("20", Ui(Function() Form.txtIdNum.Text))
+        Ui(Sub()
+               Form.txtIdNum.Text = ""
+               Form.btnReadID.PerformClick()
+           End Sub)
+        Assert.Equal("20", Ui(Function() Form.txtIdNum.Text))
+        Assert.Contains("Both Sensor ID and New Sensor ID Required", Assert.Single(Answering(Sub()
+                                                                                                  Form.txtNewIDNum.Text = ""
+                                                                                                  Form.btnSendID.PerformClick()
+                                                                                              End Sub, "OK")))
+        Answering(Sub()
+                      Form.txtNewIDNum.Text = "33"
+                      Form.btnSendID.PerformClick()
+                  End Sub)
+        Assert.Equal("Sensor ID 20 Changed To 33", Ui(Function() Form.txtProgress.Text))
+        Answering(Sub() Form.tsb_SensorsScanAll.PerformClick())
+        Assert.Equal({"33"}, SensorIDs())
+    End Sub
+
+    <Fact>
+    Public Sub MonitorShowsEachWheelAndItsCountsUntilStop()
+        ReadModule("127.0.0.1")
+        Go(Function() Form.TabPage1)
+        Dim monitoring As IAsyncResult = Nothing
+        Ui(Sub()
+               Form.chkMonitorTracking.Checked = True
+               monitoring = Form.BeginInvoke(New Action(Sub() Form.btnMonitor.PerformClick()))
+           End Sub)
+        Dim deadline As Date = Now.AddSeconds(20)
+        Do Until Ui(Function() If(Form.dgv_MonitorTracking.RowCount > 1, CStr(Form.dgv_MonitorTracking.Item(1, 1).Value), "")) = "102" Or Now > deadline
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim cells As String() = Ui(Function() {Form.dgv_MonitorTracking.Item(0, 0).Value, Form.dgv_MonitorTracking.Item(1, 1).Value, Form.dgv_MonitorTracking.Item(1, 2).Value, Form.dgv_MonitorTracking.Item(0, 3).Value, Form.dgv_MonitorTracking.Item(4, 0).Value, Form.dgv_MonitorTracking.Item(5, 2).Value}.Select(Function(v) CStr(v)).ToArray())
+        Ui(Sub() Form.btnStopAll.PerformClick())
+        Form.EndInvoke(monitoring)
+        Ui(Sub() Form.chkMonitorTracking.Checked = False)
+        Assert.Equal({"ID# 11", "102", "95", "ID# 12", "ID# 21", "15"}, cells)
+        Assert.Equal("Monitor stopped", Ui(Function() Form.txtProgress.Text))
+    End Sub
+
+End Class
