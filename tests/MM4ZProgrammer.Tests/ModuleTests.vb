@@ -276,4 +276,50 @@ Public Class ModuleTests
         Assert.Equal("Monitor stopped", Ui(Function() Form.txtProgress.Text))
     End Sub
 
+    <Fact>
+    Public Sub TCPCommunicateHandsBackTheReplyAsHex()
+        Dim com As New EthernetCom
+        Dim config As New NetworkConfig With {.IP = Net.IPAddress.Parse("127.0.0.1"), .Port = 502, .readBytes = 14, .formatstring = True,
+                                              .strTxData = Chr(0) & Chr(1) & Chr(0) & Chr(0) & Chr(0) & Chr(6) & Chr(255) & Chr(5) & Chr(2) & Chr(5) & Chr(&HAA) & Chr(3)}
+        ' Modbus TCP: the data bytes alone; a sensor that is not there answers FF.
+        Assert.Equal("AA00B503", com.TCPCommunicate(config))
+        config.strTxData = config.strTxData.Substring(0, 9) & Chr(99) & config.strTxData.Substring(10)
+        Assert.Equal("FF", com.TCPCommunicate(config))
+        ' Settings: every byte read.
+        config.Port = 30718
+        config.formatstring = False
+        config.readBytes = 124
+        config.strTxData = Chr(0) & Chr(0) & Chr(0) & Chr(&HF8)
+        Assert.StartsWith("000000F97F000001", com.TCPCommunicate(config))
+        Assert.Equal(248, com.TCPCommunicate(config).Length)
+        ' No reply read, no answer in time, no connection: "".
+        config.readBytes = 0
+        Assert.Equal("", com.TCPCommunicate(config))
+        config.readBytes = 124
+        config.strTxData = Chr(0) & Chr(0) & Chr(0) & Chr(&HFD)
+        Assert.Equal("", com.TCPCommunicate(config))
+        config.IP = Net.IPAddress.Parse("127.0.0.9")
+        Assert.Equal("", com.TCPCommunicate(config))
+    End Sub
+
+    <Fact>
+    Public Sub ScanDiagnosePassesAnalogValuesWithinFourOfTheBaselineAndA8ToC0()
+        ' Slot 6 and 7: analog value of coil 1 and 2 (B2); slot 8: baselines, coil 1 in B1.
+        Dim judge As Func(Of Integer, Integer, Integer, Integer, String) =
+            Function(analog1, analog2, baseline1, baseline2) Ui(Function()
+                                                                    Form.dgv_SensorScan.Rows.Clear()
+                                                                    Form.FillScanDiagnose(0, Chr(0) & Chr(5))
+                                                                    Form.FillScanDiagnose(6, Chr(0) & Chr(analog1))
+                                                                    Form.FillScanDiagnose(7, Chr(0) & Chr(analog2))
+                                                                    Form.FillScanDiagnose(8, Chr(baseline1) & Chr(baseline2))
+                                                                    Return CStr(Form.dgv_SensorScan.Item(7, 0).Value)
+                                                                End Function)
+        Assert.Equal("Passed", judge(&HB5, &HB7, &HB4, &HB6))
+        Assert.Equal("Passed", judge(&HA8, &HC0, &HAC, &HBC))
+        Assert.Equal("Failed", judge(&HB9, &HB7, &HB4, &HB6))
+        Assert.Equal("Failed", judge(&HB5, &HB1, &HB4, &HB6))
+        Assert.Equal("Failed", judge(&HA7, &HB7, &HA8, &HB6))
+        Assert.Equal("Failed", judge(&HB5, &HC1, &HB4, &HC0))
+    End Sub
+
 End Class
