@@ -487,9 +487,9 @@ Partial Public Class fclsFormMain
                         ListViewItemEvent.SubItems.Add(strEvent(3))
                         ListViewItemEvent.SubItems.Add(strEvent(4))
                         ListViewItemEvent.SubItems.Add(strEvent(5))
-                        ' The IP column is filled only for the "Ethernet" protocol. Otherwise it
-                        ' is blank, so every log row has seven columns.
-                        If SerialConfig.Protocol = "Ethernet" Then
+                        ' The IP column is filled only for the "Ethernet" protocol with a module
+                        ' selected. Otherwise it is blank, so every log row has seven columns.
+                        If SerialConfig.Protocol = "Ethernet" AndAlso NetworkConfig.IP IsNot Nothing Then
                             ListViewItemEvent.SubItems.Add(NetworkConfig.IP.ToString())
                         Else
                             ListViewItemEvent.SubItems.Add("")

@@ -9,7 +9,8 @@ Imports MM4ZProgrammer
 Public Module App
     Public ReadOnly IniFile As String = Path.Combine(Path.GetDirectoryName(GetType(fclsFormMain).Assembly.Location), "MM4ZProgrammer.ini")
     Public Form As fclsFormMain
-    Public StartedTitle As String
+    ''' <summary>What the window showed once it had started: title, protocol, port type, unit ID.</summary>
+    Public StartState As String()
 
     ''' <summary>
     ''' The settings the program starts with: those that WriteINI stores, the search pointed at
@@ -28,7 +29,7 @@ Public Module App
                                  onIdle = Sub()
                                               RemoveHandler Application.Idle, onIdle
                                               Form = Application.OpenForms.OfType(Of fclsFormMain)().First()
-                                              StartedTitle = Form.Text
+                                              StartState = {Form.Text, Form.stsProtocol.Text, Form.mnuProto_Serial.Checked.ToString, Form.mnuRJ451.Checked.ToString, Form.stsDetails.Text, Form.gstrSearchAddress}
                                               started.Set()
                                           End Sub
                                  AddHandler Application.Idle, onIdle
@@ -41,20 +42,24 @@ Public Module App
         If Not started.WaitOne(60000) Then Throw New TimeoutException("the program did not start")
     End Sub
 
-    ''' <summary>Runs a step on the program's thread.</summary>
+    ''' <summary>Runs a step on the program's thread, and fails when it does not end in time.</summary>
     Public Sub Ui(ByVal action As Action)
-        Start()
-        Form.Invoke(action)
+        Ui(Function()
+               action()
+               Return True
+           End Function)
     End Sub
 
     Public Function Ui(Of T)(ByVal action As Func(Of T)) As T
         Start()
-        Return CType(Form.Invoke(action), T)
+        Dim result As IAsyncResult = Form.BeginInvoke(action)
+        If Not result.AsyncWaitHandle.WaitOne(60000) Then Throw New TimeoutException("the step did not end")
+        Return CType(Form.EndInvoke(result), T)
     End Function
 
     ''' <summary>
     ''' Runs a step on the program's thread and answers the dialogs it opens, one answer each in
-    ''' turn: a button's text, or for a file dialog the file's path. Returns the dialogs' texts.
+    ''' turn: a button's text, after a text to type and "|". Returns the dialogs' titles and messages.
     ''' </summary>
     Public Function Answering(ByVal action As Action, ByVal ParamArray answers() As String) As List(Of String)
         Start()
@@ -63,7 +68,7 @@ Public Module App
         Dim deadline As Date = Now.AddSeconds(60)
         Do Until result.IsCompleted
             Thread.Sleep(50)
-            Form.Invoke(Sub()
+            Ui(Sub()
                             Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot Form AndAlso f.Visible AndAlso f.Modal)
                             If dialog Is Nothing Then Return
                             ' A message box draws its text itself: Mono keeps it in msgbox_text.
@@ -79,10 +84,12 @@ Public Module App
 
     Private Sub Answer(ByVal dialog As Form, ByVal answer As String)
         Dim controls As List(Of Control) = AllControls(dialog)
-        If answer.Contains("/") Then
-            ' A file dialog: its second combo box holds the file name.
-            controls.OfType(Of ComboBox)().ElementAt(1).Text = answer
-            answer = If(dialog.Text = "Open", "Open", "Save")
+        If answer.Contains("|") Then
+            ' "TEXT|BUTTON": the text goes where the dialog takes it, the file name box of a file
+            ' dialog (its second combo box) or an input box's text box.
+            Dim input As Control = If(controls.OfType(Of ComboBox)().Count() >= 2, controls.OfType(Of ComboBox)().ElementAt(1), controls.OfType(Of TextBox)().First())
+            input.Text = answer.Substring(0, answer.IndexOf("|"))
+            answer = answer.Substring(answer.IndexOf("|") + 1)
         End If
         Dim button As Button = controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = answer)
         If button Is Nothing Then Throw New InvalidOperationException("no " & answer & " on " & dialog.Text & ": " & String.Join(" ", controls.Select(Function(c) c.Text)))
