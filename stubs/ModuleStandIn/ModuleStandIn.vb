@@ -1,3 +1,4 @@
+' A stand-in for the zone modules (devices on the network), for runs and tests on this machine.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets

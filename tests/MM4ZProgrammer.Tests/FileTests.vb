@@ -147,4 +147,41 @@ Public Class FileTests
         Assert.Contains("8012" & vbLf & "8012" & vbLf & "0007" & vbLf & "0001" & vbLf & "0004", strText)
     End Sub
 
+    <Fact>
+    Public Sub FillEventLogDecodesEachKindOfRecord()
+        ' Records are decoded from the last one to the first: the zone fault (first) comes after
+        ' the two sample rows before it, and gives them its time.
+        Dim strRecords() As String = {
+            Record(7, "01050000", "000010160624"),
+            "8012" & "0105" & "2A2BB4B6B5B70010" & "00000000",
+            "8012" & "0106" & "2C2DB0B2A0B10021" & "00000000",
+            Record(21, "02060000"),
+            Record(1, "0112A000"),
+            Record(1, "FF000000"),
+            Record(8, "01050190"),
+            Record(9, "00000000", "000000000000").Substring(0, 20) & "453012251224",
+            Record(15, "04050000"),
+            Record(16, "01058100"),
+            Record(16, "0105C000"),
+            Record(&H77, "00000000")}
+        Dim rows() As String = Ui(Function()
+                                      Form.lstEventLog.Items.Clear()
+                                      Form.FillEventLog(String.Join("", strRecords), strRecords.Length, True, False)
+                                      Return Form.lstEventLog.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & "|" & i.SubItems(2).Text & "|" & i.SubItems(3).Text).Reverse().ToArray()
+                                  End Function)
+        Assert.Equal({
+            "Zone Fault (unresponsive sensor)|06/16/2024 10:00:00|Zone 01   Sensor ID 05",
+            "Collect Data|06/16/2024 10:00:00|Zone 01 Sensor ID 05 Sensitivity 2A/2B Baseline B4/B6 Analog B5/B7 Count 0010",
+            "Collect Data|06/16/2024 10:00:00|Zone 01 Sensor ID 06 Sensitivity 2C/2D Baseline B0/B2 Analog A0/B1 Count 0021",
+            "Count Up To Zero|06/15/2024 10:20:30|Zone 02   Sensor ID 06",
+            "Power Up|06/15/2024 10:20:30|Firmware Version: 1.18   Wheel Compensation = Enabled (only -1 count compensation)   Allow Reset After Fault = Disabled",
+            "Power Up|06/15/2024 10:20:30|",
+            "Wheel Compensation|06/15/2024 10:20:30|Zone 01   Sensor ID 05 Programmed Time: 2 sec.",
+            "Date/Time Change|00/00/2000 00:00:00|Date/Time Changed To 12/25/2024 12:30:45",
+            "Input Change State|06/15/2024 10:20:30|Input  TB1-3, Current State High",
+            "Baseline Error|06/15/2024 10:20:30|Zone 01   Sensor ID 05 Sensor Not Responding",
+            "Baseline Error|06/15/2024 10:20:30|Zone 01   Sensor ID 05   Coil #1 Sensitivity  Coil #2 Sensitivity",
+            "Undefined Event|06/15/2024 10:20:30|Event String: " & strRecords(11)}, rows)
+    End Sub
+
 End Class
