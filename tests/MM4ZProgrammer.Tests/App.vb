@@ -20,11 +20,13 @@ Public Module App
         File.WriteAllLines(IniFile, {"Protocol=" & strProtocol, "LineType=RJ45", "UnitID=7", "Port=", "SearchAddress=127.255.255.255"})
     End Sub
 
+    Private UiThread As Thread
+
     Public Sub Start()
         If Form IsNot Nothing Then Return
         Dim started As New ManualResetEvent(False)
         WriteSettings("Serial")
-        Dim ui As New Thread(Sub()
+        UiThread = New Thread(Sub()
                                  Dim onIdle As EventHandler = Nothing
                                  onIdle = Sub()
                                               RemoveHandler Application.Idle, onIdle
@@ -36,9 +38,9 @@ Public Module App
                                  Dim app As New MM4ZProgrammer.My.MyApplication()
                                  app.Run(New String() {})
                              End Sub)
-        ui.SetApartmentState(ApartmentState.STA)
-        ui.IsBackground = True
-        ui.Start()
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
         If Not started.WaitOne(60000) Then Throw New TimeoutException("the program did not start")
     End Sub
 
@@ -105,3 +107,23 @@ Public Module App
         Return result
     End Function
 End Module
+
+''' <summary>
+''' All tests share the one program, which ends with the last of them: the dialogs that it left
+''' behind are finalized while it still runs, then its window closes as a user closes it.
+''' </summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramEnd)
+End Class
+
+Public Class ProgramEnd
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If App.Form Is Nothing Then Return
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        App.Ui(Sub() App.Form.Close())
+    End Sub
+End Class

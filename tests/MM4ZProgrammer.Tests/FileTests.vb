@@ -5,6 +5,7 @@ Imports MM4ZProgrammer
 ''' The jobs that need no module: File > Open, Save and Print, and Export Log, on files made here,
 ''' each through the program's menus and dialogs.
 ''' </summary>
+<Collection("Program")>
 Public Class FileTests
     Implements IDisposable
 

@@ -5,6 +5,7 @@ Imports MM4ZProgrammer
 ''' The Ethernet jobs, each run from the program's own controls against the module stand-in,
 ''' which plays the modules of modules.txt afresh for each test.
 ''' </summary>
+<Collection("Program")>
 Public Class ModuleTests
     Implements IDisposable
 

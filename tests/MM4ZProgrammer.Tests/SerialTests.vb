@@ -4,6 +4,7 @@ Imports MM4ZProgrammer
 ''' The serial parts that run without a port: the CRC, and the checks and error paths before and
 ''' at the port, through the program's controls. Mono cannot drive a serial line end to end here.
 ''' </summary>
+<Collection("Program")>
 Public Class SerialTests
     Implements IDisposable
 

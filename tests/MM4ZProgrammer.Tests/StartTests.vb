@@ -5,6 +5,7 @@ Imports MM4ZProgrammer
 ''' The start, and the settings that WriteINI stores: protocol, port type, unit ID and COM port,
 ''' shown in the status bar and menus, and there again when the program starts next time.
 ''' </summary>
+<Collection("Program")>
 Public Class StartTests
 
     <Fact>
