@@ -460,8 +460,9 @@ Partial Public Class fclsFormMain
 
         ' What WriteINI stored, a "name=value" line each, in the folder of this program's file
         g_AppFolder = Path.GetDirectoryName(GetType(fclsFormMain).Assembly.Location)
-        If File.Exists(Path.Combine(g_AppFolder, "MM4ZProgrammer.ini")) Then
-            For Each strLine As String In File.ReadAllLines(Path.Combine(g_AppFolder, "MM4ZProgrammer.ini"))
+        Dim strIniFile As String = Path.Combine(g_AppFolder, "MM4ZProgrammer.ini")
+        If File.Exists(strIniFile) Then
+            For Each strLine As String In File.ReadAllLines(strIniFile)
                 If strLine.Contains("=") Then strSettings(strLine.Substring(0, strLine.IndexOf("="))) = strLine.Substring(strLine.IndexOf("=") + 1)
             Next
         End If
