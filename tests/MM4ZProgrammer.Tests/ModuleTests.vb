@@ -21,8 +21,9 @@ Public Class ModuleTests
         StandIn.Stop()
     End Sub
 
-    Private Function Detail(ByVal intItem As Integer) As String
-        Return Ui(Function() Form.lstEthernetDetails.Items(intItem).SubItems(1).Text)
+    ''' <summary>The values of Device Details, from the IP address to Allow Reset After Fault.</summary>
+    Private Function Details() As String()
+        Return Ui(Function() Form.lstEthernetDetails.Items.Cast(Of ListViewItem)().Skip(1).Select(Function(i) i.SubItems(1).Text).ToArray())
     End Function
 
     ''' <summary>Searches, then selects the module at strAddress and reads it with Edit.</summary>
@@ -53,14 +54,7 @@ Public Class ModuleTests
     <Fact>
     Public Sub EditReadsTheSelectedModule()
         Assert.Empty(ReadModule("127.0.0.1"))
-        Assert.Equal("127.0.0.1", Detail(1))
-        Assert.Equal("255.255.255.0", Detail(2))
-        Assert.Equal("127.0.0.254", Detail(3))
-        Assert.Equal("01", Detail(4))
-        Assert.Equal("1.19 / 2.0", Detail(5))
-        Assert.Equal("Enabled", Detail(6))
-        Assert.Equal("30 Sec.", Detail(7))
-        Assert.Equal("Enabled", Detail(8))
+        Assert.Equal({"127.0.0.1", "255.255.255.0", "127.0.0.254", "01", "1.19 / 2.0", "Enabled", "30 Sec.", "Enabled"}, Details())
         Assert.True(Ui(Function() Form.mnuWrite.Enabled))
     End Sub
 
@@ -68,7 +62,7 @@ Public Class ModuleTests
     Public Sub EditWithNoModuleSelectedReadsNothing()
         Answering(Sub() Form.mnuSearch1.PerformClick())
         Assert.Empty(Answering(Sub() Form.EditIP()))
-        Assert.Equal("", Detail(1))
+        Assert.Equal("", Details()(0))
     End Sub
 
     <Fact>
@@ -89,13 +83,7 @@ Public Class ModuleTests
         Assert.Equal("Module Configuration change successful", Ui(Function() Form.txtProgress.Text))
         Assert.Equal(Now.ToString("yy"), StandIn.Modules(0).DateTime(6).ToString("X2"))
         Answering(Sub() Form.mnuRefresh.PerformClick())
-        Assert.Equal("127.0.0.9", Detail(1))
-        Assert.Equal("255.255.0.0", Detail(2))
-        Assert.Equal("127.0.0.10", Detail(3))
-        Assert.Equal("09", Detail(4))
-        Assert.Equal("Enabled only for -1 count", Detail(6))
-        Assert.Equal("45 Sec.", Detail(7))
-        Assert.Equal("Disabled", Detail(8))
+        Assert.Equal({"127.0.0.9", "255.255.0.0", "127.0.0.10", "09", "1.19 / 2.0", "Enabled only for -1 count", "45 Sec.", "Disabled"}, Details())
     End Sub
 
     <Fact>
