@@ -146,13 +146,15 @@ Partial Public Class fclsFormMain
 				End If
 			End If
 
-			WriteNetworkConfig()
+			If WriteNetworkConfig() = False Then
+				Exit Sub 'If the network config write fails, stop write process
+			End If
 
 			DisableModulesTab()
 
 			ModulesGood = True
 		Catch excError As Exception
-
+			MainError()
 		Finally
 			If dgv_Addresses.SelectedRows.Count > 0 Then
 				With dgv_Addresses.SelectedCells
@@ -291,7 +293,7 @@ Partial Public Class fclsFormMain
 			DisableModulesTab()
 			ModulesGood = True
 		Catch excError As Exception
-
+			MainError()
 		Finally
 
 			If ModulesGood = True Then
@@ -313,7 +315,7 @@ Partial Public Class fclsFormMain
 
 		End If
 	End Sub
-	Public Sub WriteNetworkConfig()
+	Public Function WriteNetworkConfig() As Boolean
 
 		'WriteNetworkConfig
 		Dim abytIP(12) As Byte
@@ -358,12 +360,12 @@ Partial Public Class fclsFormMain
 						End If
 						If strDigit = "" Then
 							MessageBox.Show("Error", "IP Address", MessageBoxButtons.OK)
-							Exit Sub
+							Return False
 						End If
 						intBit = CInt(strDigit)
 						If intBit > 255 Then
 							MessageBox.Show("Error", "IP Address", MessageBoxButtons.OK)
-							Exit Sub
+							Return False
 						End If
 						intOctet += 1
 						intStart = intOctet
@@ -392,7 +394,7 @@ Partial Public Class fclsFormMain
 			End Select
 
 			MessageBox.Show(strIP & " not in proper IP format" & Environment.NewLine & "please reformat and retry", "Inproper Format", MessageBoxButtons.OK)
-			Exit Sub
+			Return False
 		End Try
 
 
@@ -441,11 +443,12 @@ Partial Public Class fclsFormMain
 			strReturnData = cmd.TCPCommunicate(NetworkConfig)
 			lstUDPSearch.Enabled = True 'Restore the list and UDP scanning
 			txtProgress.Text = "Network Config. changed"
+			Return True
 		Catch excError As Exception
-			Exit Sub
+			Return False
 		End Try
 
-	End Sub
+	End Function
 #End Region
 
 #Region "Write Date / Time"

@@ -570,6 +570,8 @@ Partial Public Class fclsFormMain
 
     Private Sub DataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgv_EthernetConfig.EditingControlShowing
         Try
+            ' The grid shows the same editing control again, so the handler is attached once.
+            RemoveHandler e.Control.KeyPress, AddressOf dgv_EthernetConfig_KeyPress
             AddHandler e.Control.KeyPress, AddressOf dgv_EthernetConfig_KeyPress
         Catch ex As Exception
 
@@ -666,14 +668,14 @@ Partial Public Class fclsFormMain
 
                 Loop
 
-                ' Timer is seconds since midnight.
-                g_dblDelay = Microsoft.VisualBasic.DateAndTime.Timer + 1.25
+                ' The Stopwatch's seconds, unlike Timer's, do not start again at midnight.
+                g_dblDelay = Stopwatch.GetTimestamp() / Stopwatch.Frequency + 1.25
 
                 ' blnReceived and gstrRxd are only cleared here. The loop keeps the UI message
                 ' pump running while it polls them.
                 Do
                     Application.DoEvents()
-                Loop Until g_dblDelay < Microsoft.VisualBasic.DateAndTime.Timer Or blnReceived
+                Loop Until g_dblDelay < Stopwatch.GetTimestamp() / Stopwatch.Frequency Or blnReceived
 
                 ' A reply of any other length, including a partial one seen when blnReceived is
                 ' set, counts as a failed attempt.
@@ -686,8 +688,8 @@ Partial Public Class fclsFormMain
                     If strData <> strReturn.Substring(strReturn.Length - 2, 2) Then
 
                         'Add a delay before sending again
-                        dblTimeLimit = Microsoft.VisualBasic.DateAndTime.Timer + 0.1
-                        Do Until dblTimeLimit < Microsoft.VisualBasic.DateAndTime.Timer
+                        dblTimeLimit = Stopwatch.GetTimestamp() / Stopwatch.Frequency + 0.1
+                        Do Until dblTimeLimit < Stopwatch.GetTimestamp() / Stopwatch.Frequency
 
                         Loop
                         Continue For
@@ -711,8 +713,8 @@ Partial Public Class fclsFormMain
 
 
                     'Add a delay before sending again
-                    dblTimeLimit = Microsoft.VisualBasic.DateAndTime.Timer + 0.1
-                    Do Until dblTimeLimit < Microsoft.VisualBasic.DateAndTime.Timer
+                    dblTimeLimit = Stopwatch.GetTimestamp() / Stopwatch.Frequency + 0.1
+                    Do Until dblTimeLimit < Stopwatch.GetTimestamp() / Stopwatch.Frequency
 
                     Loop
 
@@ -787,8 +789,8 @@ Partial Public Class fclsFormMain
             lstUDPSearch.Items.Clear()
             udp.EnableBroadcast = True
             udp.Send(New Byte() {0, 0, 0, &HF6}, 4, gstrSearchAddress, 30718)
-            dblTimeLimit = Microsoft.VisualBasic.DateAndTime.Timer + 1
-            Do While Microsoft.VisualBasic.DateAndTime.Timer < dblTimeLimit
+            dblTimeLimit = Stopwatch.GetTimestamp() / Stopwatch.Frequency + 1
+            Do While Stopwatch.GetTimestamp() / Stopwatch.Frequency < dblTimeLimit
                 Application.DoEvents()
                 If udp.Available > 0 Then
                     bytReply = udp.Receive(remote)
@@ -849,10 +851,10 @@ Partial Public Class fclsFormMain
             blnReceived = False
             gstrRxd = ""
             SerialPort1.Write(bytes, 0, bytes.Length)
-            g_dblDelay = Microsoft.VisualBasic.DateAndTime.Timer + 1.25
+            g_dblDelay = Stopwatch.GetTimestamp() / Stopwatch.Frequency + 1.25
             Do
                 Application.DoEvents()
-            Loop Until g_dblDelay < Microsoft.VisualBasic.DateAndTime.Timer Or blnReceived
+            Loop Until g_dblDelay < Stopwatch.GetTimestamp() / Stopwatch.Frequency Or blnReceived
             Return gstrRxd
         Catch e As Exception
             If SerialPort1.IsOpen Then SerialPort1.Close()

@@ -392,8 +392,9 @@ Partial Public Class fclsFormMain
 
 Finished:
         Catch ex As Exception
+            MainError()
         Finally
-            ' Runs on every exit, including exceptions, which Catch discards. It stops polling,
+            ' Runs on every exit, including exceptions, which Catch shows. It stops polling,
             ' disables Stop, closes the port and gives the buttons back.
             g_blnLoopControl = False
             btnStopAll.Enabled = False

@@ -338,12 +338,14 @@ exitcoil:
 
                             ' A four-byte reply counts only when it echoes the requested register
                             ' first and ends with &H3; its middle two bytes are the data passed
-                            ' on. A wrong four-byte reply is not retried, and that slot is left
-                            ' empty.
+                            ' on. A wrong four-byte reply is not retried: at slot 0 the ID is
+                            ' skipped, as it has no row, and a later slot is left empty.
                             If strRxData.Length = 4 Then
                                 If (strRxData.Substring(0, 1) = Chr(Rxbytes(2))) And (strRxData.Substring(3, 1) = Chr(&H3)) Then
                                     FoundIDs = 0
                                     FillScanDiagnose(indx, strRxData.Substring(1, 2))
+                                ElseIf indx = 0 Then
+                                    Exit For
                                 End If
                             Else
                                 ' No reply to slot 0 means no sensor at this ID, so the ID is
@@ -362,11 +364,10 @@ exitcoil:
                         NetworkConfig.formatstring = True
                         ' This is the detection read of register &HD5. A sensor counts as present
                         ' only when the reply's third byte echoes indexID. A reply that is not 8
-                        ' hex characters skips the ID without a retry, while an empty reply ends
-                        ' the whole scan.
+                        ' hex characters, or none, skips the ID without a retry.
                         NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(2) + Chr(indexID) + Chr(&HD5) + Chr(&H3)
                         strRxData = ethernet.TCPCommunicate(NetworkConfig)
-                        If strRxData = "" Then Exit Sub
+                        If strRxData = "" Then Continue For
                         If strRxData.Length = 8 Then
                             strByte = strRxData
                             strRxData = ""
@@ -376,6 +377,7 @@ exitcoil:
 
                             If (strRxData.Substring(0, 1) = Chr(&HD5)) And (strRxData.Substring(2, 1) = Chr(indexID)) Then
                                 strData(0) = strRxData.Substring(1, 2)
+                                FoundIDs = 0
                                 ' While the zone is enabled and occupied, slots 1 to 4 get two
                                 ' zero bytes each and show as 00/00.
                                 If blnCoilEnable = False Then
@@ -384,7 +386,6 @@ exitcoil:
                                     strData(3) = Chr(0) + Chr(0)
                                     strData(4) = Chr(0) + Chr(0)
                                 Else
-                                    FoundIDs = 0
                                     For indx2 = 0 To 3
                                         NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(2) + Chr(Rxbytes(1)) + Chr(indx2) + Chr(&H3)
                                         strRxData = ethernet.TCPCommunicate(NetworkConfig)

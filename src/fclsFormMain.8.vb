@@ -113,8 +113,8 @@ Partial Public Class fclsFormMain
                         Me.NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(6) & Chr(255) & Chr(5) & Chr(bytscan(0)) & Chr(intID) & Chr(bytscan(2)) & Chr(bytscan(3))
                         ' so can decode HEX string:
                         strRxdata = EthernetCom.TCPCommunicate(Me.NetworkConfig)
-                        ' no reply if invalid ID
-                        If strRxdata = "" Then Exit Sub
+                        ' no reply if invalid ID: go on to the next
+                        If strRxdata = "" Then Continue For
                         strResp = strRxdata
                         strRxdata = ""
                         For i = 0 To strResp.Length - 1 Step 2
@@ -138,6 +138,7 @@ Partial Public Class fclsFormMain
             Next
             Exit Sub
         Catch ex As Exception
+            MainError()
         Finally
             Me.txtProgress.Text = ""
             If SerialPort1.IsOpen Then
@@ -148,7 +149,8 @@ Partial Public Class fclsFormMain
     End Sub
     ''' <summary>
     ''' Writes a header and one line per event, with seven tab-joined columns. An item with fewer
-    ''' than seven subitems throws in the inner Try, and the file keeps the lines already written.
+    ''' than seven subitems throws in the inner Try, which shows the error, and the file keeps the
+    ''' lines already written.
     ''' </summary>
     Public Sub WriteToTabFile()
         Dim strFile As String
@@ -187,6 +189,7 @@ Partial Public Class fclsFormMain
                         s.WriteLine(String.Join(vbTab, staArgs))
                     Next
                 Catch
+                    MainError()
                 Finally
                     ' The writer is flushed and closed on both the success and the error path, so
                     ' the rows written so far reach the disk.
@@ -210,6 +213,7 @@ Partial Public Class fclsFormMain
         Dim intCounter As Integer
         Dim lviItem As ListViewItem
         Dim strOutput As String = ""
+        Dim strField As String
         dlgSaveFile.Filter = "(*.csv)|*.csv"
         If dlgSaveFile.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
@@ -220,8 +224,11 @@ Partial Public Class fclsFormMain
                     For intCounter = 0 To lviItem.SubItems.Count - 1
                         ' Every field, including the last, is followed by a comma. A row writes
                         ' all of its subitems, even when there are more subitems than header
-                        ' names.
-                        strOutput = strOutput & lviItem.SubItems(intCounter).Text & ","
+                        ' names. A field with a comma, quote or line break is quoted, its quotes
+                        ' doubled.
+                        strField = lviItem.SubItems(intCounter).Text
+                        If strField.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then strField = """" & strField.Replace("""", """""") & """"
+                        strOutput = strOutput & strField & ","
                     Next
                     strOutput = strOutput & Environment.NewLine
                 Next
@@ -230,6 +237,7 @@ Partial Public Class fclsFormMain
                 End If
                 File.WriteAllText(strFile, strOutput)
             Catch ex As Exception
+                MainError()
             Finally
                 dlgSaveFile.FileName = ""
             End Try
@@ -238,8 +246,8 @@ Partial Public Class fclsFormMain
     End Sub
     ''' <summary>
     ''' Exports the event log to an .xls workbook through Excel COM. Errors inside the inner Try
-    ''' close the workbook without saving. Errors outside it, such as Excel not being creatable,
-    ''' lead to the offer of a tab-delimited export instead.
+    ''' close the workbook without saving, and are shown. Errors outside it, such as Excel not being
+    ''' creatable, lead to the offer of a tab-delimited export instead.
     ''' </summary>
     Private Sub tsdd_toCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsdd_toCSV.Click
         Dim intCounter As Integer
@@ -306,6 +314,7 @@ Partial Public Class fclsFormMain
                     xlBook.Close(True, strFile)
                 Catch ex As Exception
                     xlBook.Close(False, strFile)
+                    MainError()
                 Finally
                     txtProgress.Text = ""
                     ProgressBar.Value = ProgressBar.Minimum

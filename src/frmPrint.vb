@@ -31,6 +31,7 @@ Public Class frmPrint
         If chkSensorInfo.Checked Then
             combined = combined Or 4096
         End If
+        fclsFormMain.gblPrintSelect = combined
         ' Print runs before Close, so the main form is still disabled while it works.
         fclsFormMain.Print()
         Me.Close()

@@ -39,6 +39,8 @@ Public Class StandInModule
     Public DateTime() As Byte
     ''' <summary>Sensor ID to its registers, each two bytes B1 B2.</summary>
     Public Sensors As New SortedDictionary(Of Byte, Dictionary(Of Byte, Byte()))
+    ''' <summary>Sensor IDs that give no reply: the module answers with no data.</summary>
+    Public Silent As New List(Of Byte)
     ''' <summary>Each wheel: column, row, ID, In count, Out count.</summary>
     Public Wheels As New List(Of Integer())
 End Class
@@ -76,6 +78,7 @@ Public Class StandIn
                     Next
                     m.Sensors(CByte(w(1))) = registers
                 Case "wheel" : m.Wheels.Add(w.Skip(1).Select(Function(s) CInt(s)).ToArray())
+                Case "silent" : m.Silent.AddRange(w.Skip(1).Select(Function(s) CByte(s)))
             End Select
         Next
         For Each m In standIn.Modules
@@ -243,10 +246,11 @@ Public Class StandIn
     End Function
 
     ''' <summary>
-    ''' Reads (value Nothing) or writes a sensor's register. A sensor that is not there answers FF;
-    ''' ID 153 reaches the sensor when it is the only one.
+    ''' Reads (value Nothing) or writes a sensor's register. A sensor that is not there answers FF,
+    ''' a silent ID nothing; ID 153 reaches the sensor when it is the only one.
     ''' </summary>
     Private Shared Function Sensor(ByVal m As StandInModule, ByVal bytID As Byte, ByVal bytRegister As Byte, ByVal value() As Byte) As Byte()
+        If m.Silent.Contains(bytID) Then Return {}
         If bytID = 153 AndAlso m.Sensors.Count = 1 Then bytID = m.Sensors.Keys.First()
         If Not m.Sensors.ContainsKey(bytID) Then Return {&HFF}
         If bytRegister = &HD5 Then

@@ -123,17 +123,28 @@ Public Class FileTests
         Assert.Equal({"Event ID|Event Description|Date/Time|Additional Information|Inputs/Outputs|EventString|IP Address"}.Concat(rows), File.ReadAllLines(strText).Select(Function(l) l.Replace(vbTab, "|")))
         Assert.Equal({strHeader}.Concat(rows.Select(Function(r) r & "|")), File.ReadAllLines(strCsv).Select(Function(l) l.Replace(",", "|")))
         Assert.Equal({strHeader & "|Event String|IP Address"}.Concat(rows), File.ReadAllLines(strExcel).Select(Function(l) l.Replace(vbTab, "|")))
+        ' A field with a comma in it is quoted.
+        Ui(Sub() Form.FillEventLog(Record(15, "04050000"), 1, True, False))
+        strCsv = Path.Combine(Folder, "input.csv")
+        Answering(Sub() Form.tsdd_toCSVFile.PerformClick(), strCsv & "|Save")
+        Assert.Equal("000F,Input Change State,06/15/2024 10:20:30,""Input  TB1-3, Current State High"",12 / 34,000F3020101506240C40123404050000,,", File.ReadAllLines(strCsv).Last())
     End Sub
 
     <Fact>
     Public Sub PrintPrintsTheEventLogOnThePrinter()
         Open(SampleFile())
+        ' 100 more events, 0163 down to 0100, take the log onto a second page.
+        Ui(Sub() Form.FillEventLog(String.Concat(Enumerable.Range(&H100, 100).Select(Function(i) Record(i, "00000000"))), 100, True, False))
         Dim strPDF As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
         Dim before() As String = If(Directory.Exists(strPDF), Directory.GetFiles(strPDF), {})
         Ui(Sub() Form.mnuPrint.PerformClick())
         Assert.False(Ui(Function() Form.Enabled))
-        Assert.Single(Answering(Sub() Global.MM4ZProgrammer.My.MyProject.Forms.frmPrint.btnPrint.PerformClick(), "OK"))
+        Assert.Single(Answering(Sub()
+                                    Global.MM4ZProgrammer.My.MyProject.Forms.frmPrint.chkErrorLog.Checked = True
+                                    Global.MM4ZProgrammer.My.MyProject.Forms.frmPrint.btnPrint.PerformClick()
+                                End Sub, "OK"))
         Assert.True(Ui(Function() Form.Enabled))
+        Assert.Equal(8192, Ui(Function() Form.gblPrintSelect))
         Dim strPrinted As String = Nothing
         Dim deadline As Date = Now.AddSeconds(60)
         Do While strPrinted Is Nothing And Now < deadline
@@ -145,7 +156,9 @@ Public Class FileTests
         Dim text As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & strPrinted & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim strText As String = text.StandardOutput.ReadToEnd()
         Assert.Contains("MM4Z ProgrammerVersion", strText)
-        Assert.Contains("8012" & vbLf & "8012" & vbLf & "0007" & vbLf & "0001" & vbLf & "0004", strText)
+        Assert.Contains("8012" & vbLf & "8012" & vbLf & "0007" & vbLf & "0001" & vbLf & "0004" & vbLf & "0163", strText)
+        Assert.Contains("0101" & vbLf & "0100", strText)
+        Assert.Equal(2, strText.Count(Function(c) c = ChrW(12)))
     End Sub
 
     <Fact>
@@ -164,7 +177,8 @@ Public Class FileTests
             Record(15, "04050000"),
             Record(16, "01058100"),
             Record(16, "0105C000"),
-            Record(&H77, "00000000")}
+            Record(&H77, "00000000"),
+            "0000" & "102030150624" & "112233160624" & "0000"}
         Dim rows() As String = Ui(Function()
                                       Form.lstEventLog.Items.Clear()
                                       Form.FillEventLog(String.Join("", strRecords), strRecords.Length, True, False)
@@ -182,7 +196,8 @@ Public Class FileTests
             "Input Change State|06/15/2024 10:20:30|Input  TB1-3, Current State High",
             "Baseline Error|06/15/2024 10:20:30|Zone 01   Sensor ID 05 Sensor Not Responding",
             "Baseline Error|06/15/2024 10:20:30|Zone 01   Sensor ID 05   Coil #1 Sensitivity  Coil #2 Sensitivity",
-            "Undefined Event|06/15/2024 10:20:30|Event String: " & strRecords(11)}, rows)
+            "Undefined Event|06/15/2024 10:20:30|Event String: " & strRecords(11),
+            "PC/Module Date/Time||PC Date/Time: 10:20:30 15/06/24 Module Date/Time: 11:22:33 16/06/24"}, rows)
     End Sub
 
 End Class

@@ -97,12 +97,21 @@ Public Class ModuleTests
                                 Form.mnuWrite.PerformClick()
                             End Sub, "OK")
         Assert.Contains("IP Address Not in proper format", Assert.Single(dialogs))
+        ' A short address that the network settings cannot take ends the write unsuccessful.
+        ReadModule("127.0.0.1")
+        dialogs = Answering(Sub()
+                                Form.dgv_EthernetConfig.Item(1, 1).Value = "127.0.1"
+                                Form.mnuWrite.PerformClick()
+                            End Sub, "OK")
+        Assert.Contains("not in proper IP format", Assert.Single(dialogs))
+        Assert.Equal("Module Configuration change unsuccessful", Ui(Function() Form.txtProgress.Text))
     End Sub
 
     <Fact>
     Public Sub AutoDetectListsTheSensors()
         ReadModule("127.0.0.1")
         Go(Function() Form.TabPage7)
+        ' ID 4 gives no reply: the scan goes on past it, as Scan/Diagnose does.
         Assert.Empty(Answering(Sub() Form.tsb_SensorsScanAll.PerformClick()))
         Assert.Equal({"05", "06", "12"}, SensorIDs())
     End Sub
@@ -117,6 +126,11 @@ Public Class ModuleTests
         Assert.Equal({"05", "05/08", "B5", "05/08", "B7", "2B/2A", "B6/B4", "Passed"}, rows(0))
         Assert.Equal("Failed", rows(1)(7))
         Assert.Equal("Passed", rows(2)(7))
+        ' With the zone occupied, a sensor given up (7) leaves the next one (8) its row.
+        ReadModule("127.0.0.2")
+        Go(Function() Form.TabPage7)
+        Assert.Contains("Threshold Values will not be updated", Assert.Single(Answering(Sub() Form.tsb_ScanDiagnose.PerformClick(), "OK")))
+        Assert.Equal({"08", "00/00", "C8", "00/00", "B4", "31/30", "B5/B5", "Failed"}, Ui(Function() Form.dgv_SensorScan.Rows.Cast(Of DataGridViewRow)().Single().Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray()))
     End Sub
 
     <Fact>
