@@ -1,11 +1,6 @@
-Imports System
 Imports System.IO
-Imports System.Threading
-Imports System.Collections.Generic
-Imports System.ComponentModel
-Imports System.Windows.Forms
-Imports Microsoft.Office
 Imports Microsoft.Office.Interop
+
 Partial Public Class fclsFormMain
     Inherits System.Windows.Forms.Form
 

@@ -1,11 +1,6 @@
-Imports System
 Imports System.IO.Ports
-Imports Microsoft.Office.Interop
-Imports System.Threading
-
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Security.Permissions
 
 Partial Public Class fclsFormMain
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,5 @@
-Imports System.Threading
-Imports System.IO.Ports
-Imports System.Net.Sockets
 Imports System.Net
+
 Partial Public Class fclsFormMain
 	Inherits System.Windows.Forms.Form
 

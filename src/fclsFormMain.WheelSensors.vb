@@ -1,8 +1,3 @@
-Imports System.IO.Ports
-Imports System.Net.Sockets
-
-Imports Microsoft.Office.Interop
-
 Partial Public Class fclsFormMain
     Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,3 @@
-Imports System.Threading
-Imports System.IO.Ports
-Imports System.Drawing.Printing
-Imports Excel = Microsoft.Office.Interop.Excel
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class fclsFormMain
     Inherits System.Windows.Forms.Form
