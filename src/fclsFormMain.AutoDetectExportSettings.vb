@@ -428,13 +428,6 @@ Partial Public Class fclsFormMain
     Private Sub tsbReadModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbReadModule.Click
         EditIP_Serial()
     End Sub
-    Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If SerialPort1.DtrEnable = True Then
-            SerialPort1.DtrEnable = False
-        Else
-            SerialPort1.DtrEnable = True
-        End If
-    End Sub
     Private Sub mnuSupportSite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSupportSite.Click
         Try
             System.Diagnostics.Process.Start("http://www.support.example/MM4Z Module Programmer")

@@ -14,7 +14,6 @@ Partial Public Class fclsFormMain
     Public Sub EditIP_Serial()
         'Retrieve all available module information from Serial Adapter Modbus RTU
 
-        Dim objCom As EthernetCom
         Dim objSerialCom As SerialCom
         Dim blnException As Boolean
         Dim Slave_Buffer As Byte()
@@ -29,15 +28,6 @@ Partial Public Class fclsFormMain
         Dim bytSetBits As Byte
         Dim c As Integer
 
-        bytSetBits = 248
-        strTemp = vbNullChar & vbNullChar & vbNullChar
-        strTemp = strTemp & Chr(bytSetBits)
-
-        Dim lview As New ListView
-        lview = lstEthernetDetails
-
-
-        objCom = New EthernetCom
         ' Six-byte read request: unit, function 3, start register high and low, register count
         ' high and low. RS232Communicate1 adds the CRC.
         Slave_Buffer = New Byte(5) {}
@@ -287,14 +277,6 @@ Partial Public Class fclsFormMain
         Dim bytSetBits As Byte
         Dim c As Integer
 
-        bytSetBits = 248
-        strTemp = vbNullChar & vbNullChar & vbNullChar
-        strTemp = strTemp & Chr(bytSetBits)
-
-        Dim lview As New ListView
-        lview = lstEthernetDetails
-
-
         objCom = New EthernetCom
 
         Try
@@ -534,11 +516,6 @@ Partial Public Class fclsFormMain
 
     End Sub
 
-    Private Sub mnuEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        EditIP()
-    End Sub
-
-
     ''' <summary>
     ''' Lets only the digits 0-9, backspace (8) and the period (46) reach the editing control. Every
     ''' other key is swallowed.
@@ -575,10 +552,6 @@ Partial Public Class fclsFormMain
 
 #End Region
 
-
-    Private Sub mnuEdit1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        EditIP()
-    End Sub
 
     Private Sub mnuSearch1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSearch1.Click
         UDPSearch()

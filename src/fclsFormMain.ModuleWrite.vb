@@ -3,11 +3,6 @@ Imports System.Net
 Partial Public Class fclsFormMain
 	Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-
 #Region "Write Ethernet Config"
 	Public Function CheckIPFormats() As Boolean
 		Dim tryIP As IPAddress
@@ -50,7 +45,6 @@ Partial Public Class fclsFormMain
 		Dim bytCount As Integer
 		Dim intWcTime As Integer
 		strExtra = ""
-		Dim strError As String = ""
 		Dim ModulesGood As Boolean = False
 
 		Try
@@ -176,10 +170,10 @@ Partial Public Class fclsFormMain
 
 	End Sub
 	Public Sub WriteSerial()
-		Dim cmd As New EthernetCom, bytModuleDataConfig As Byte, bytModuleAddress As Byte
+		Dim bytModuleDataConfig As Byte, bytModuleAddress As Byte
 		Dim readBytes() As Byte = New Byte(6) {}, cmdCOM As New SerialCom
-		Dim bytWCTime As Byte, bytWriteDelay As Byte, TimeOut As Boolean
-		Dim strExtra As String = "", strError As String = ""
+		Dim TimeOut As Boolean
+		Dim strExtra As String = ""
 		Dim ModulesGood As Boolean = False, intWcTime As Integer
 		Dim bytCount1 As Integer
 
@@ -322,8 +316,7 @@ Partial Public Class fclsFormMain
 		Dim blnMore As Boolean
 		Dim strCurrentIP As String = ""
 		Dim strIP As String = ""
-		Dim ModulesGood As Boolean = False, strReturnData As String
-		Dim strError As String
+		Dim strReturnData As String
 		Dim cmd As New EthernetCom, strNetwork As String
 		txtProgress.Text = "Assigning Network Config..."
 		Application.DoEvents()
@@ -453,10 +446,10 @@ Partial Public Class fclsFormMain
 	Public Function WriteDateTime() As Boolean
 
 		Dim cmd As New EthernetCom
-		Dim objReadBytes(12) As Byte, ErrorFound As Boolean, bytTemp As Integer
+		Dim objReadBytes(12) As Byte, bytTemp As Integer
 		Dim strTemp As String = "", strAM_PM As String = ""
 		Dim datMyDate As Date, intCounter As Integer = 0
-		Dim bytBit0_7 As Byte, strWriteString As String = "", strReturnData As String = ""
+		Dim strWriteString As String = "", strReturnData As String = ""
 		Dim TimeOut As Boolean = False
 
 		datMyDate = Now

@@ -1,8 +1,6 @@
 Partial Public Class fclsFormMain
     Inherits System.Windows.Forms.Form
 
-    Private h As String
-
     ''' <summary>
     ''' Reads every sensor value once, then keeps polling the count and status values while
     ''' g_blnLoopControl stays True. Every exit, including the early ones, passes through Finally.
@@ -14,22 +12,12 @@ Partial Public Class fclsFormMain
         ' requests.
         Dim strTxData(3) As Byte
         Dim bytLoopCounter As Byte
-        Dim objSerialCom As SerialCom
         Dim strModbusString As String
-        Dim Bytes(1) As Byte
-        Dim byteCount As Byte
         Dim g As Integer
-        Dim strtemp As String
         Dim i As Integer
-        Dim blnFirstLoop As Boolean
-        Dim u As Integer
-        Dim x As Integer
         Dim blnReadNow As Boolean
         Try
             bytLoopCounter = 0
-            objSerialCom = New SerialCom
-            byteCount = 4
-            blnFirstLoop = True
             Dim objEthernetCom As New EthernetCom
             Dim blnFlg As Boolean = False
             Dim Address(5) As Byte
@@ -390,7 +378,6 @@ Partial Public Class fclsFormMain
 
             End If
 
-Finished:
         Catch ex As Exception
             MainError()
         Finally
@@ -414,7 +401,6 @@ Finished:
         Dim blnFlg As Boolean
         Dim txdrgsID(6) As Byte
         Dim strResponse As String = ""
-        Dim strtemp As String
         Dim blnAddresType5 As Boolean = False
         Dim strModbusString As String
         strModbusString = ""
@@ -515,7 +501,6 @@ Finished:
                 End If
             End If
 
-Finished:
         Catch ex As Exception
         Finally
             If Me.SerialPort1.IsOpen = True Then Me.SerialPort1.Close()

@@ -379,17 +379,5 @@ Partial Public Class fclsFormMain
     ''' them. No events arrive while it is Nothing.
     ''' </summary>
     Private WithEvents _EthernetCom As EthernetCom
-    ''' <summary>
-    ''' Same rule as above: serial events reach this form only while this field refers to a live
-    ''' instance. Replacing the instance drops the handlers from the old one.
-    ''' </summary>
-    Private WithEvents _SerialCom As SerialCom
-
-    ''' <summary>
-    ''' Binds to the kernel32 export RtlZeroMemory. Length is a count of bytes, so it must not be
-    ''' larger than the buffer being cleared, or memory past the end is overwritten. Declared
-    ''' Private, so only this class can call it.
-    ''' </summary>
-    Private Declare Ansi Sub ZeroMemory Lib "kernel32.dll" Alias "RtlZeroMemory" (ByRef Destination As String, ByVal Length As Integer)
 
 End Class
