@@ -76,7 +76,7 @@ Partial Public Class fclsFormMain
                             bytRS485SensorScanCMD(5) = bytscan(3)  'etx
                             SerialConfig.Txbytes = bytRS485SensorScanCMD
                             Me.SerialConfig.BytesToRead = 10
-                            strRxdata = RS232Communicate1(Me.SerialConfig, blnExit)
+                            strRxdata = RS232Communicate(Me.SerialConfig, blnExit)
                             'convert from ascii
                             strResp = strRxdata
                             strRxdata = ""
@@ -244,7 +244,7 @@ Partial Public Class fclsFormMain
     ''' close the workbook without saving, and are shown. Errors outside it, such as Excel not being
     ''' creatable, lead to the offer of a tab-delimited export instead.
     ''' </summary>
-    Private Sub tsdd_toCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsdd_toCSV.Click
+    Private Sub tsdd_toExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsdd_toExcel.Click
         Dim intCounter As Integer
         Dim lviItem As ListViewItem
         Dim strOutput As String = ""
@@ -392,25 +392,25 @@ Partial Public Class fclsFormMain
         Catch ex As Exception
         Finally
             tmrTimer.Stop()
-            FilLEthernetDetailsSerial()
+            FillEthernetDetailsSerial()
         End Try
     End Sub
     Private Sub mnuProto_Serial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuProto_Serial.Click
         SerialSelected()
     End Sub
-    Private Sub mmnu4Pin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu4Pin1.Click
+    Private Sub mnu4Pin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu4Pin.Click
         'change line type to 4 Pin
-        mnu4Pin1.Checked = True
-        mnuRJ451.Checked = False
+        mnu4Pin.Checked = True
+        mnuRJ45.Checked = False
         ' The value must match the "4Pin" or "RJ45" strings compared in SensorAutoDetect. Any
         ' other line type sends nothing during a serial scan.
         Me.SerialConfig.LineType = "4Pin"
         WriteINI()
     End Sub
-    Private Sub mnuRJ45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRJ451.Click
+    Private Sub mnuRJ45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRJ45.Click
         'change line type to RJ45
-        mnuRJ451.Checked = True
-        mnu4Pin1.Checked = False
+        mnuRJ45.Checked = True
+        mnu4Pin.Checked = False
         Me.SerialConfig.LineType = "RJ45"
         WriteINI()
     End Sub
@@ -444,7 +444,7 @@ Partial Public Class fclsFormMain
     Private Sub fclsFormMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim strSettings As New Dictionary(Of String, String) From {{"Protocol", "Ethernet"}, {"LineType", ""}, {"UnitID", "1"}, {"Port", ""}, {"SearchAddress", "255.255.255.255"}}
         ' Chr and Asc go by the ANSI code page, so with its encoding the frames that
-        ' RS232Communicate1 builds as strings go out byte for byte.
+        ' RS232Communicate builds as strings go out byte for byte.
         SerialConfig = New SerialConfig
         SerialConfig.Encoding = System.Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.ANSICodePage)
         SerialPort1.Encoding = SerialConfig.Encoding
@@ -468,7 +468,7 @@ Partial Public Class fclsFormMain
         mnuCOM.Text = "COM Port: " & SerialConfig.Port
         SerialConfig.UnitID = strSettings("UnitID")
         cmbUnitID.Text = SerialConfig.UnitID
-        If strSettings("LineType") = "4Pin" Then mmnu4Pin_Click(Me, e)
+        If strSettings("LineType") = "4Pin" Then mnu4Pin_Click(Me, e)
         If strSettings("LineType") = "RJ45" Then mnuRJ45_Click(Me, e)
         If strSettings("Protocol") = "Serial" Then
             SerialSelected()

@@ -145,7 +145,7 @@ Partial Class fclsFormMain
         Me.ts_EventLog = New System.Windows.Forms.ToolStrip
         Me.mnuReadLog = New System.Windows.Forms.ToolStripButton
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton
-        Me.tsdd_toCSV = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsdd_toExcel = New System.Windows.Forms.ToolStripMenuItem
         Me.tsdd_toText = New System.Windows.Forms.ToolStripMenuItem
         Me.tsdd_toCSVFile = New System.Windows.Forms.ToolStripMenuItem
         Me.lstEventLog = New System.Windows.Forms.ListView
@@ -203,8 +203,8 @@ Partial Class fclsFormMain
         Me.Panel5 = New System.Windows.Forms.Panel
         Me.ts_WheelSensors = New System.Windows.Forms.ToolStrip
         Me.mnubtnPortType = New System.Windows.Forms.ToolStripDropDownButton
-        Me.mnu4Pin1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuRJ451 = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnu4Pin = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRJ45 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.tsb_SensorsScanAll = New System.Windows.Forms.ToolStripButton
         Me.tsb_ScanDiagnose = New System.Windows.Forms.ToolStripButton
@@ -1668,7 +1668,7 @@ Partial Class fclsFormMain
         '
         'ToolStripDropDownButton1
         '
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsdd_toCSV, Me.tsdd_toCSVFile, Me.tsdd_toText})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsdd_toExcel, Me.tsdd_toCSVFile, Me.tsdd_toText})
         Me.ToolStripDropDownButton1.Font = New System.Drawing.Font("Arial", 10.0!)
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -1676,11 +1676,11 @@ Partial Class fclsFormMain
         Me.ToolStripDropDownButton1.Size = New System.Drawing.Size(105, 22)
         Me.ToolStripDropDownButton1.Text = "Export Log"
         '
-        'tsdd_toCSV
+        'tsdd_toExcel
         '
-        Me.tsdd_toCSV.Name = "tsdd_toCSV"
-        Me.tsdd_toCSV.Size = New System.Drawing.Size(136, 22)
-        Me.tsdd_toCSV.Text = "To Excel.."
+        Me.tsdd_toExcel.Name = "tsdd_toExcel"
+        Me.tsdd_toExcel.Size = New System.Drawing.Size(136, 22)
+        Me.tsdd_toExcel.Text = "To Excel.."
         '
         'tsdd_toCSVFile
         '
@@ -2242,24 +2242,24 @@ Partial Class fclsFormMain
         'mnubtnPortType
         '
         Me.mnubtnPortType.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.mnubtnPortType.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu4Pin1, Me.mnuRJ451})
+        Me.mnubtnPortType.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu4Pin, Me.mnuRJ45})
         Me.mnubtnPortType.Image = CType(resources.GetObject("mnubtnPortType.Image"), System.Drawing.Image)
         Me.mnubtnPortType.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.mnubtnPortType.Name = "mnubtnPortType"
         Me.mnubtnPortType.Size = New System.Drawing.Size(126, 22)
         Me.mnubtnPortType.Text = "      Port Type    "
         '
-        'mnu4Pin1
+        'mnu4Pin
         '
-        Me.mnu4Pin1.Name = "mnu4Pin1"
-        Me.mnu4Pin1.Size = New System.Drawing.Size(110, 22)
-        Me.mnu4Pin1.Text = "4 Pin"
+        Me.mnu4Pin.Name = "mnu4Pin"
+        Me.mnu4Pin.Size = New System.Drawing.Size(110, 22)
+        Me.mnu4Pin.Text = "4 Pin"
         '
-        'mnuRJ451
+        'mnuRJ45
         '
-        Me.mnuRJ451.Name = "mnuRJ451"
-        Me.mnuRJ451.Size = New System.Drawing.Size(110, 22)
-        Me.mnuRJ451.Text = "RJ45"
+        Me.mnuRJ45.Name = "mnuRJ45"
+        Me.mnuRJ45.Size = New System.Drawing.Size(110, 22)
+        Me.mnuRJ45.Text = "RJ45"
         '
         'ToolStripSeparator1
         '

@@ -29,7 +29,7 @@ Partial Public Class fclsFormMain
         Dim c As Integer
 
         ' Six-byte read request: unit, function 3, start register high and low, register count
-        ' high and low. RS232Communicate1 adds the CRC.
+        ' high and low. RS232Communicate adds the CRC.
         Slave_Buffer = New Byte(5) {}
         objSerialCom = New SerialCom
         blnException = False
@@ -38,7 +38,7 @@ Partial Public Class fclsFormMain
                 tsbReadModule.Enabled = False
 
 
-                FilLEthernetDetailsSerial()
+                FillEthernetDetailsSerial()
 
 
                 If objSerialCom.CheckSerialParameters(SerialConfig) = False Then
@@ -54,15 +54,15 @@ Partial Public Class fclsFormMain
                 Slave_Buffer(5) = &H4
                 SerialConfig.Txbytes = Slave_Buffer
 
-                ' This is the full reply length, CRC included. RS232Communicate1 drops the first 4
+                ' This is the full reply length, CRC included. RS232Communicate drops the first 4
                 ' and last 2 bytes, so 10 bytes leave 4 data bytes, which is 8 hex characters.
                 SerialConfig.BytesToRead = 10
 
-                ' Set before RS232Communicate1, which opens the port if it is closed.
+                ' Set before RS232Communicate, which opens the port if it is closed.
                 SerialPort1.BaudRate = 19200
 
 
-                strData = RS232Communicate1(SerialConfig, blnException)
+                strData = RS232Communicate(SerialConfig, blnException)
                 If blnException = True Then Exit Sub
                 If strData.Length <> 8 Then Exit Sub
                 items = lstEthernetDetails.Items.Item(2)
@@ -161,7 +161,7 @@ Partial Public Class fclsFormMain
                     SerialPort1.BaudRate = 19200
 
 
-                    strData = RS232Communicate1(SerialConfig, blnException)
+                    strData = RS232Communicate(SerialConfig, blnException)
 
                     If blnException = True Then Exit Sub
                     If strData.Length <> 4 Then Exit Sub
@@ -193,7 +193,7 @@ Partial Public Class fclsFormMain
                     SerialConfig.BytesToRead = 8
 
 
-                    strData = RS232Communicate1(SerialConfig, blnException)
+                    strData = RS232Communicate(SerialConfig, blnException)
                     If blnException = True Then Exit Sub
                     If strData.Length <> 4 Then Exit Sub
 
@@ -540,7 +540,7 @@ Partial Public Class fclsFormMain
         End Try
     End Sub
 
-    Private Sub DataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgv_EthernetConfig.EditingControlShowing
+    Private Sub dgv_EthernetConfig_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgv_EthernetConfig.EditingControlShowing
         Try
             ' The grid shows the same editing control again, so the handler is attached once.
             RemoveHandler e.Control.KeyPress, AddressOf dgv_EthernetConfig_KeyPress
@@ -553,7 +553,7 @@ Partial Public Class fclsFormMain
 #End Region
 
 
-    Private Sub mnuSearch1_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSearch1.Click
+    Private Sub mnuSearch1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSearch1.Click
         UDPSearch()
 
     End Sub
@@ -585,7 +585,7 @@ Partial Public Class fclsFormMain
     ''' exactly BytesToRead bytes with a valid CRC. Returns the data bytes as uppercase hex, or ""
     ''' on failure. On exception it closes the port and sets blnException.
     ''' </summary>
-    Public Function RS232Communicate1(ByVal SerialConfig As SerialConfig, ByRef blnException As Boolean) As String
+    Public Function RS232Communicate(ByVal SerialConfig As SerialConfig, ByRef blnException As Boolean) As String
         Dim strReturn As String = ""
         Dim strData2 As String = ""
         Dim strData As String = ""
@@ -704,13 +704,13 @@ Partial Public Class fclsFormMain
                 End If
             End If
 
-            RS232Communicate1 = strReturn
+            RS232Communicate = strReturn
 
         Catch e As Exception
             If SerialPort1.IsOpen Then SerialPort1.Close()
             blnException = True
             MainError()
-            RS232Communicate1 = ""
+            RS232Communicate = ""
         End Try
     End Function
 
@@ -726,7 +726,7 @@ Partial Public Class fclsFormMain
     ''' <summary>
     ''' The same for the serial layout, which EditIP_Serial and WriteSerial index.
     ''' </summary>
-    Public Sub FilLEthernetDetailsSerial()
+    Public Sub FillEthernetDetailsSerial()
         FillDetails(New String() {"", "Unit ID", "Firmware Version", "Wheel Compensation", "Wheel Compensation Time", "Allow Reset After Fault"}, _
                     New String() {"", "Unit ID", "Firmware Version", "Wheel Compensation", "Wheel Compensation Time", "Set Date/Time", "", "", "Allow Reset After Fault"}, 4)
     End Sub
@@ -778,7 +778,7 @@ Partial Public Class fclsFormMain
 
     ''' <summary>
     ''' Adds what the port received to gstrRxd, and sets blnReceived once the
-    ''' SerialConfig.BytesToRead characters that RS232Communicate1 waits for are in. Runs on the
+    ''' SerialConfig.BytesToRead characters that RS232Communicate waits for are in. Runs on the
     ''' port's own thread, so it touches no control.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived

@@ -216,7 +216,7 @@ Partial Public Class fclsFormMain
 						readBytes(6) = bytModuleDataConfig
 				End Select
 				SerialConfig.Txbytes = readBytes
-				strRxdata = RS232Communicate1(SerialConfig, TimeOut)
+				strRxdata = RS232Communicate(SerialConfig, TimeOut)
 				If strRxdata.Length <> 2 Or TimeOut = True Then
 					Exit Sub
 				Else
@@ -254,7 +254,7 @@ Partial Public Class fclsFormMain
 				readBytes(7) = bytModuleDataConfig 'Low byte
 
 				SerialConfig.Txbytes = readBytes
-				strRxdata = RS232Communicate1(SerialConfig, TimeOut)
+				strRxdata = RS232Communicate(SerialConfig, TimeOut)
 				If strRxdata.Length <> 2 Or TimeOut = True Then
 					Exit Sub
 				Else
@@ -513,7 +513,7 @@ Partial Public Class fclsFormMain
 				SerialConfig.Txbytes = objReadBytes
 				SerialConfig.BytesToRead = 7
 				SerialPort1.BaudRate = 19200 'Set baud to 19200 to write date and time
-				strReturnData = RS232Communicate1(SerialConfig, TimeOut)
+				strReturnData = RS232Communicate(SerialConfig, TimeOut)
 
 				If TimeOut Then Exit Function
 

@@ -117,7 +117,7 @@ Partial Public Class fclsFormMain
                     Me.SerialConfig.BytesToRead = 7
                     ' Status request: unit ID, &H5, then the frame with code &HBB. This reply is
                     ' compared as a 2-character string without hex decoding.
-                    strRxdata = RS232Communicate1(Me.SerialConfig, blnFlg)
+                    strRxdata = RS232Communicate(Me.SerialConfig, blnFlg)
                     If blnFlg Then
                         Exit Sub
                     End If
@@ -154,7 +154,7 @@ Partial Public Class fclsFormMain
                             Address(5) = strTxData(3)
                             Me.SerialConfig.Txbytes = Address
                             Me.SerialConfig.BytesToRead = 10
-                            strRxdata = RS232Communicate1(Me.SerialConfig, blnFlg)
+                            strRxdata = RS232Communicate(Me.SerialConfig, blnFlg)
                             If blnFlg Then
                                 Exit Sub
                             End If
@@ -225,7 +225,7 @@ Partial Public Class fclsFormMain
                                 Address(5) = strTxData(3)
                                 Me.SerialConfig.Txbytes = Address
                                 Me.SerialConfig.BytesToRead = 10
-                                strRxdata = RS232Communicate1(Me.SerialConfig, blnFlg)
+                                strRxdata = RS232Communicate(Me.SerialConfig, blnFlg)
 
                                 If blnFlg Then
                                     Exit Sub
@@ -456,7 +456,7 @@ Partial Public Class fclsFormMain
                     bytes(5) = txdrgsID(5)
                     Me.SerialConfig.Txbytes = bytes
                     Me.SerialConfig.BytesToRead = 10
-                    strResponse = RS232Communicate1(Me.SerialConfig, blnFlg)
+                    strResponse = RS232Communicate(Me.SerialConfig, blnFlg)
                     ' An empty reply exits before blnFlg is checked. The result is reported as an
                     ' error.
                     If strResponse = "" Then Exit Sub

@@ -77,7 +77,7 @@ Partial Public Class fclsFormMain
                         RxD2(5) = Txbytes(5)
                         SerialConfig.Txbytes = RxD2
                         SerialConfig.BytesToRead = 10
-                        strRxData = RS232Communicate1(SerialConfig, g_blnSerialError)
+                        strRxData = RS232Communicate(SerialConfig, g_blnSerialError)
                         strByte = strRxData
                         strRxData = ""
                         For indx2 = 0 To strByte.Length - 1 Step 2
@@ -321,7 +321,7 @@ exitcoil:
                                 RxD2(5) = &H3
                                 SerialConfig.Txbytes = RxD2
                                 SerialConfig.BytesToRead = 10
-                                strRxData = RS232Communicate1(SerialConfig, g_blnSerialError)
+                                strRxData = RS232Communicate(SerialConfig, g_blnSerialError)
                                 If g_blnSerialError = True Then Exit Sub
                                 strByte = strRxData
                                 strRxData = ""
@@ -577,7 +577,7 @@ exitcoil:
                 Else
                     SerialConfig.Txbytes = New Byte() {SerialConfig.UnitID, 5, &H2, bytIDnum, &HD5, &H3}
                     SerialConfig.BytesToRead = 10
-                    strResp = RS232Communicate1(SerialConfig, blnFlg)
+                    strResp = RS232Communicate(SerialConfig, blnFlg)
                 End If
             ElseIf SerialConfig.Protocol = "Ethernet" Then
                 NetworkConfig.readBytes = 14

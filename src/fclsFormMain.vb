@@ -236,7 +236,7 @@ Partial Public Class fclsFormMain
     Friend WithEvents btnStopAll As System.Windows.Forms.Button
     Friend WithEvents Panel5 As System.Windows.Forms.Panel
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents tsdd_toCSV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsdd_toExcel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsdd_toText As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsdd_toCSVFile As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
@@ -296,8 +296,8 @@ Partial Public Class fclsFormMain
     Friend WithEvents clmTestStatus As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents mnuUserGuide As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnubtnPortType As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents mnu4Pin1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuRJ451 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu4Pin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRJ45 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents clm_EventIPAddress As System.Windows.Forms.ColumnHeader
     Friend WithEvents clmSensorID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents mnuSupportSite As System.Windows.Forms.ToolStripMenuItem

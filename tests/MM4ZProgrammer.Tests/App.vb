@@ -31,7 +31,7 @@ Public Module App
                                  onIdle = Sub()
                                               RemoveHandler Application.Idle, onIdle
                                               Form = Application.OpenForms.OfType(Of fclsFormMain)().First()
-                                              StartState = {Form.Text, Form.stsProtocol.Text, Form.mnuProto_Serial.Checked.ToString, Form.mnuRJ451.Checked.ToString, Form.stsDetails.Text, Form.gstrSearchAddress}
+                                              StartState = {Form.Text, Form.stsProtocol.Text, Form.mnuProto_Serial.Checked.ToString, Form.mnuRJ45.Checked.ToString, Form.stsDetails.Text, Form.gstrSearchAddress}
                                               started.Set()
                                           End Sub
                                  AddHandler Application.Idle, onIdle

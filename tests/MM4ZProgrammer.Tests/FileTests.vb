@@ -118,7 +118,7 @@ Public Class FileTests
         Dim strExcel As String = Path.Combine(Folder, "log.xls")
         Answering(Sub() Form.tsdd_toText.PerformClick(), strText & "|Save")
         Answering(Sub() Form.tsdd_toCSVFile.PerformClick(), strCsv & "|Save")
-        Answering(Sub() Form.tsdd_toCSV.PerformClick(), strExcel & "|Save")
+        Answering(Sub() Form.tsdd_toExcel.PerformClick(), strExcel & "|Save")
         Dim strHeader As String = "Event ID|Event Discription|Date/Time|Additional Information|Inputs/Outputs"
         Assert.Equal({"Event ID|Event Description|Date/Time|Additional Information|Inputs/Outputs|EventString|IP Address"}.Concat(rows), File.ReadAllLines(strText).Select(Function(l) l.Replace(vbTab, "|")))
         Assert.Equal({strHeader}.Concat(rows.Select(Function(r) r & "|")), File.ReadAllLines(strCsv).Select(Function(l) l.Replace(",", "|")))

@@ -46,14 +46,14 @@ Public Class SerialTests
     Public Sub APortThatDoesNotOpenEndsTheJobWithTheError()
         Ui(Sub()
                Form.SerialConfig.Port = "/dev/mm4z-none"
-               Form.mnu4Pin1.PerformClick()
+               Form.mnu4Pin.PerformClick()
            End Sub)
         ' SerialCommunicate on the 4-pin line: the error, and the scan ends at the first ID.
         Dim dialogs As List(Of String) = Answering(Sub() Form.tsb_SensorsScanAll.PerformClick())
         Assert.StartsWith("Error", Assert.Single(dialogs))
         Assert.Equal(0, Ui(Function() Form.dgv_SensorID.RowCount))
-        ' RS232Communicate1 through the module: the error, then the read gives up.
-        Ui(Sub() Form.mnuRJ451.PerformClick())
+        ' RS232Communicate through the module: the error, then the read gives up.
+        Ui(Sub() Form.mnuRJ45.PerformClick())
         dialogs = Answering(Sub() Form.tsbReadModule.PerformClick())
         Assert.Equal(2, dialogs.Count)
         Assert.StartsWith("Error", dialogs(0))

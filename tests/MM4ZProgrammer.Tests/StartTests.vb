@@ -20,11 +20,11 @@ Public Class StartTests
     Public Sub SettingsChosenComeBackAtTheNextStart()
         Ui(Sub() Form.mnuProto_Serial.PerformClick())
         Ui(Sub()
-               Form.mnu4Pin1.PerformClick()
+               Form.mnu4Pin.PerformClick()
                Form.cmbUnitID.SelectedItem = "12"
            End Sub)
         Assert.Single(Answering(Sub() Form.mnuCOM.PerformClick(), "/dev/ttyS7|OK"))
-        Assert.Equal({"Protocol: Serial", "Unit ID: 12", "COM Port: /dev/ttyS7", "True"}, Ui(Function() {Form.stsProtocol.Text, Form.stsDetails.Text, Form.mnuCOM.Text, Form.mnu4Pin1.Checked.ToString}))
+        Assert.Equal({"Protocol: Serial", "Unit ID: 12", "COM Port: /dev/ttyS7", "True"}, Ui(Function() {Form.stsProtocol.Text, Form.stsDetails.Text, Form.mnuCOM.Text, Form.mnu4Pin.Checked.ToString}))
         ' A unit ID that is not a number changes nothing.
         Ui(Sub() Form.cmbUnitID.SelectedIndex = -1)
         Assert.Equal("12", Ui(Function() Form.SerialConfig.UnitID))
@@ -34,7 +34,7 @@ Public Class StartTests
                                                Return f
                                            End Function)
         Try
-            Assert.Equal({"Protocol: Serial", "Unit ID: 12", "COM Port: /dev/ttyS7", "True", "True", "False"}, Ui(Function() {nextStart.stsProtocol.Text, nextStart.stsDetails.Text, nextStart.mnuCOM.Text, nextStart.mnuProto_Serial.Checked.ToString, nextStart.mnu4Pin1.Checked.ToString, nextStart.mnuRJ451.Checked.ToString}))
+            Assert.Equal({"Protocol: Serial", "Unit ID: 12", "COM Port: /dev/ttyS7", "True", "True", "False"}, Ui(Function() {nextStart.stsProtocol.Text, nextStart.stsDetails.Text, nextStart.mnuCOM.Text, nextStart.mnuProto_Serial.Checked.ToString, nextStart.mnu4Pin.Checked.ToString, nextStart.mnuRJ45.Checked.ToString}))
             Ui(Sub() Form.mnuProto_Ethernet.PerformClick())
             Assert.Contains("Protocol=Ethernet", File.ReadAllText(App.IniFile))
         Finally
