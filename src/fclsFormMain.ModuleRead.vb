@@ -17,11 +17,11 @@ Partial Public Class fclsFormMain
         Dim objSerialCom As SerialCom
         Dim blnException As Boolean
         Dim Slave_Buffer As Byte()
-        Dim intModbusTimeout As Integer
+        Dim intWheelCompTime As Integer
 
 
         Dim strTemp As String = ""
-        Dim strIPAddress As String = ""
+        Dim strFirmware As String = ""
         Dim items As New ListViewItem
         Dim blnDone As Boolean = False
         Dim strData As String = ""
@@ -68,9 +68,9 @@ Partial Public Class fclsFormMain
                 items = lstEthernetDetails.Items.Item(2)
                 ' Data bytes 1 and 2 are shown as major.minor with a two-digit minor, for example
                 ' 01 12 gives "1.18".
-                strIPAddress = CInt(Val("&h" & strData.Substring(2, 2))).ToString & "." & CInt(Val("&h" & strData.Substring(4, 2))).ToString("00")
-                items.SubItems.Item(1).Text = strIPAddress
-                dgv_EthernetConfig.Item(1, 2).Value = strIPAddress
+                strFirmware = CInt(Val("&h" & strData.Substring(2, 2))).ToString & "." & CInt(Val("&h" & strData.Substring(4, 2))).ToString("00")
+                items.SubItems.Item(1).Text = strFirmware
+                dgv_EthernetConfig.Item(1, 2).Value = strFirmware
                 dgv_EthernetConfig.Item(1, 2).ReadOnly = True
 
                 Dim bytMajor, bytMinor As Byte
@@ -94,11 +94,11 @@ Partial Public Class fclsFormMain
                 dgv_EthernetConfig.Item(1, 3) = combo
 
                 '****************************************
-                '**********Set Bits ***********
+                '**********Wheel Compensation ***********
                 '****************************************
                 bytSetBits = Val("&h" & strData.Substring(0, 2))
                 strTemp = "Disabled"
-                ' Data byte 0: bit 7 (128) enables the count option. Bit 5 (32) narrows it to -1
+                ' Data byte 0: bit 7 (128) enables wheel compensation. Bit 5 (32) narrows it to -1
                 ' counts, and is read only from version 274 up.
                 If (bytSetBits And 128) = 128 Then
                     strTemp = "Enabled"
@@ -114,10 +114,10 @@ Partial Public Class fclsFormMain
 
 
                 '****************************************
-                '**********Half Duplex ***********
+                '**********Allow Reset After Fault ***********
                 '****************************************
                 strTemp = "Disabled"
-                ' Bit 6 (64) of the same flag byte is half duplex.
+                ' Bit 6 (64) of the same flag byte allows reset after fault.
                 If (bytSetBits And 64) = 64 Then
                     strTemp = "Enabled"
                 End If
@@ -199,12 +199,12 @@ Partial Public Class fclsFormMain
 
                     bytMajor = Val("&h" & strData.Substring(0, 2))
                     bytMinor = Val("&h" & strData.Substring(2, 2))
-                    intModbusTimeout = CInt(bytMajor) * 256 + CInt(bytMinor)
+                    intWheelCompTime = CInt(bytMajor) * 256 + CInt(bytMinor)
                     ' The register counts 5 ms steps, for example 6000 gives 30 seconds. The
                     ' Double result is rounded when stored in the Integer.
-                    intModbusTimeout = intModbusTimeout * 0.005
+                    intWheelCompTime = intWheelCompTime * 0.005
                 Else
-                    intModbusTimeout = 30
+                    intWheelCompTime = 30
                 End If
 
 
@@ -216,11 +216,11 @@ Partial Public Class fclsFormMain
                 dgv_EthernetConfig.Item(2, 4).Value = "Seconds"
                 ' The combo offers only 30 to 300. Out-of-range values still show in the list but
                 ' leave the combo unset.
-                If intModbusTimeout >= 30 And intModbusTimeout <= 300 Then
-                    combo.Value = intModbusTimeout.ToString
+                If intWheelCompTime >= 30 And intWheelCompTime <= 300 Then
+                    combo.Value = intWheelCompTime.ToString
                 End If
                 items = lstEthernetDetails.Items.Item(4)
-                items.SubItems.Item(1).Text = intModbusTimeout.ToString & " Sec."
+                items.SubItems.Item(1).Text = intWheelCompTime.ToString & " Sec."
                 Dim [boolean] As DataGridViewCheckBoxCell
                 [boolean] = New DataGridViewCheckBoxCell()
                 ' The checkbox row starts unchecked on every read.
@@ -280,7 +280,7 @@ Partial Public Class fclsFormMain
         objCom = New EthernetCom
 
         Try
-            Dim strTxD2 As String
+            Dim strHardware As String
 
 
             If lstUDPSearch.SelectedItems.Count = 0 Then Exit Sub
@@ -316,7 +316,7 @@ Partial Public Class fclsFormMain
             dgv_EthernetConfig.Item(1, 1).Value = gblIPSelect
 
 
-            '*************Get Subnet Mask***********
+            '*************Get Default Gateway***********
             strIPAddress = ""
             For x = 0 To 3
                 ' The second four-byte group starts at character 24, which is byte 12 after the
@@ -328,18 +328,18 @@ Partial Public Class fclsFormMain
             items.SubItems.Item(1).Text = strIPAddress.Substring(0, strIPAddress.Length - 1)
             dgv_EthernetConfig.Item(1, 3).Value = strIPAddress.Substring(0, strIPAddress.Length - 1)
 
-            '*************Get Gateway***********
+            '*************Get Subnet Mask***********
             strIPAddress = ""
             ' One byte at character 12 is used as a shift count. The mask is printed high byte
             ' first, for example 8 gives FFFFFF00, shown as 255.255.255.0. Integer shifts use only
             ' the low 5 bits, so 32 gives 255.255.255.255.
             intSelected = Val("&H" & strData.Substring((3 * 2) + 6, 2))
             intSelected = -1 << intSelected
-            Dim bytTimeoutCT As Byte
-            Dim intModbusTimeout As Integer
+            Dim bytMaskByte As Byte
+            Dim intWheelCompTime As Integer
             For x = 3 To 0 Step -1
-                bytTimeoutCT = 255 And (intSelected >> (x * 8))
-                strIPAddress = strIPAddress & bytTimeoutCT.ToString() & "."
+                bytMaskByte = 255 And (intSelected >> (x * 8))
+                strIPAddress = strIPAddress & bytMaskByte.ToString() & "."
             Next
             items = lstEthernetDetails.Items.Item(2)
             items.SubItems.Item(1).Text = strIPAddress.Substring(0, strIPAddress.Length - 1)
@@ -376,12 +376,12 @@ Partial Public Class fclsFormMain
                                             Chr(243) & "z" & vbNullChar & Chr(2)
                 NetworkConfig.readBytes = 12
                 NetworkConfig.formatstring = True
-                strTxD2 = objCom.TCPCommunicate(NetworkConfig)
-                If strTxD2 = "" Then Exit Sub
+                strHardware = objCom.TCPCommunicate(NetworkConfig)
+                If strHardware = "" Then Exit Sub
                 ' Unlike the serial path, a reply of another length keeps the firmware-only text
                 ' and carries on.
-                If strTxD2.Length = 4 Then
-                    strTemp = CInt(Val("&h" & strTxD2.Substring(0, 2))).ToString() & "." & CInt(Val("&h" & strTxD2.Substring(2, 2))).ToString()
+                If strHardware.Length = 4 Then
+                    strTemp = CInt(Val("&h" & strHardware.Substring(0, 2))).ToString() & "." & CInt(Val("&h" & strHardware.Substring(2, 2))).ToString()
                     dgv_EthernetConfig.Item(0, 5).Value = "Firmware / Hardware Version"
                     ' items still refers to list item 5, set above.
                     dgv_EthernetConfig.Item(1, 5).Value = dgv_EthernetConfig.Item(1, 5).Value & " / " & strTemp
@@ -390,7 +390,7 @@ Partial Public Class fclsFormMain
                 End If
             End If
 
-            '*************Get Combo:CT_PULSE_ENABLE***********
+            '*************Get Combo:Wheel Compensation***********
 
             Dim combo As DataGridViewComboBoxCell
             combo = New DataGridViewComboBoxCell()
@@ -417,7 +417,7 @@ Partial Public Class fclsFormMain
             items = lstEthernetDetails.Items.Item(6)
             items.SubItems.Item(1).Text = strTemp
             dgv_EthernetConfig.Item(1, 6).Value = strTemp
-            '*************Get Combo:Half Duplex***********
+            '*************Get Combo:Allow Reset After Fault***********
             strTemp = "Disabled"
             If (bytSetBits And 64) = 64 Then
                 strTemp = "Enabled"
@@ -446,7 +446,7 @@ Partial Public Class fclsFormMain
             combo.Value = strTemp
             items.SubItems.Item(1).Text = strTemp
             dgv_EthernetConfig.Item(1, 4) = combo
-            '*************Get Polling Timeout***********
+            '*************Get Wheel Compensation Time***********
             If g_intCurrentFirmVersion > 272 Then
 
                 NetworkConfig.Port = 502
@@ -460,10 +460,10 @@ Partial Public Class fclsFormMain
                 If strData.Length <> 4 Then Exit Sub
                 bytMajor = Val("&h" & strData.Substring(0, 2))
                 bytMinor = Val("&h" & strData.Substring(2, 2))
-                intModbusTimeout = CInt(bytMajor) * 256 + CInt(bytMinor)
-                intModbusTimeout = intModbusTimeout * 0.005
+                intWheelCompTime = CInt(bytMajor) * 256 + CInt(bytMinor)
+                intWheelCompTime = intWheelCompTime * 0.005
             Else
-                intModbusTimeout = 30
+                intWheelCompTime = 30
             End If
 
 
@@ -473,11 +473,11 @@ Partial Public Class fclsFormMain
             Next
             dgv_EthernetConfig.Item(1, 7) = combo
             dgv_EthernetConfig.Item(2, 7).Value = "Seconds"
-            If intModbusTimeout >= 30 And intModbusTimeout <= 300 Then
-                combo.Value = intModbusTimeout.ToString
+            If intWheelCompTime >= 30 And intWheelCompTime <= 300 Then
+                combo.Value = intWheelCompTime.ToString
             End If
             items = lstEthernetDetails.Items(7)
-            items.SubItems.Item(1).Text = intModbusTimeout.ToString & " Sec."
+            items.SubItems.Item(1).Text = intWheelCompTime.ToString & " Sec."
 
 
             Dim [boolean] As DataGridViewCheckBoxCell

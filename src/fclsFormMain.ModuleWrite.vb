@@ -67,7 +67,7 @@ Partial Public Class fclsFormMain
 				bytModuleDataConfig = bytModuleDataConfig Or &H40
 			End If
 
-			bytWcTime = CByte(CInt(dgv_EthernetConfig.Item(1, 4).Value))  'Use Wc time low byte
+			bytWcTime = CByte(CInt(dgv_EthernetConfig.Item(1, 4).Value))  'Unit ID
 
 			For bytCount = 0 To 1
 				'If Network config write fails, return error
