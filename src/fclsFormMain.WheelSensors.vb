@@ -5,8 +5,8 @@ Partial Public Class fclsFormMain
 
     Private Sub btnSendCoilData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendCoilData.Click
 
-        Dim g_blnSerialError As Boolean
-        Dim Txbytes(6), RxD2(5) As Byte
+        Dim blnSerialError As Boolean
+        Dim Txbytes(6), bytRJ45Frame(5) As Byte
         Dim idx As Integer
         Dim strRxData As String = ""
         Dim blnPassFail As Boolean = False, indx2 As Integer, indx As Integer
@@ -38,7 +38,6 @@ Partial Public Class fclsFormMain
             For idx = 0 To 4
                 Application.DoEvents()
                 Txbytes(2) = idx
-                'Read A/D Value
                 Txbytes(4) = 0
                 Select Case idx
                     Case 0
@@ -65,19 +64,19 @@ Partial Public Class fclsFormMain
                     If SerialConfig.LineType = "4Pin" Then
                         SerialConfig.Txbytes = Txbytes
                         SerialConfig.BytesToRead = 4
-                        strRxData = SerialCommunicate(SerialConfig, g_blnSerialError)
+                        strRxData = SerialCommunicate(SerialConfig, blnSerialError)
                     ElseIf SerialConfig.LineType = "RJ45" Then
                         ' This is the same request as the Ethernet frame: unit, function 6, sensor
                         ' ID and register as the address, then the two data bytes.
-                        RxD2(0) = SerialConfig.UnitID
-                        RxD2(1) = &H6
-                        RxD2(2) = Txbytes(1)
-                        RxD2(3) = Txbytes(2)
-                        RxD2(4) = Txbytes(4)
-                        RxD2(5) = Txbytes(5)
-                        SerialConfig.Txbytes = RxD2
+                        bytRJ45Frame(0) = SerialConfig.UnitID
+                        bytRJ45Frame(1) = &H6
+                        bytRJ45Frame(2) = Txbytes(1)
+                        bytRJ45Frame(3) = Txbytes(2)
+                        bytRJ45Frame(4) = Txbytes(4)
+                        bytRJ45Frame(5) = Txbytes(5)
+                        SerialConfig.Txbytes = bytRJ45Frame
                         SerialConfig.BytesToRead = 10
-                        strRxData = RS232Communicate(SerialConfig, g_blnSerialError)
+                        strRxData = RS232Communicate(SerialConfig, blnSerialError)
                         strByte = strRxData
                         strRxData = ""
                         For indx2 = 0 To strByte.Length - 1 Step 2
@@ -88,7 +87,7 @@ Partial Public Class fclsFormMain
                     ' Exit Sub still runs Finally, which reports failure and re-enables the
                     ' controls. Every early exit above does the same, including the missing-ID
                     ' prompt.
-                    If g_blnSerialError = True Then Exit Sub
+                    If blnSerialError = True Then Exit Sub
                 ElseIf SerialConfig.Protocol = "Ethernet" Then
                     ethernet = New EthernetCom
                     NetworkConfig.readBytes = 14
@@ -143,19 +142,18 @@ exitcoil:
     End Sub
 
     Public Sub FillScanDiagnose(ByVal intindex As Integer, ByVal strRxData As String)
-        Dim iCoil1PLow As Integer
-        Dim iCoil1PHigh As Integer
+        Dim intAnalog1 As Integer
+        Dim intAnalog2 As Integer
         Dim blnPassFail As Boolean = False
-        Dim bytData(3) As Byte
 
         ' These values persist between calls. Case 0 fixes the row that cases 1 to 8 write into,
         ' and cases 6 and 7 store the values case 8 judges. Each sensor's slots must therefore
         ' arrive in order 0..8 before the next sensor's slot 0.
-        Static bytThreshold1(1) As Byte
-        Static bytThreshold2(1) As Byte
+        Static bytAnalog(1) As Byte
+        Static bytBaseline(1) As Byte
         ' This is a Byte, so a row index above 255 would overflow and be swallowed by the empty
         ' Catch. A full scan of 4..&HFE without &H99 adds at most 250 rows.
-        Static intPosColumn As Byte
+        Static bytRow As Byte
 
         ' Any fault, such as a pair shorter than two characters or an unfilled slot, ends the call
         ' quietly and leaves the cell unchanged.
@@ -163,54 +161,54 @@ exitcoil:
             Select Case intindex
                 Case 0
                     dgv_SensorScan.Rows.Add()
-                    intPosColumn = dgv_SensorScan.RowCount - 1
-                    dgv_SensorScan.Item(0, intPosColumn).Value = Asc(strRxData.Substring(1, 1)).ToString("00")
+                    bytRow = dgv_SensorScan.RowCount - 1
+                    dgv_SensorScan.Item(0, bytRow).Value = Asc(strRxData.Substring(1, 1)).ToString("00")
                 Case 1
-                    dgv_SensorScan.Item(1, intPosColumn).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c) + "/"
+                    dgv_SensorScan.Item(1, bytRow).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c) + "/"
                 Case 2
-                    dgv_SensorScan.Item(1, intPosColumn).Value = dgv_SensorScan.Item(1, intPosColumn).Value & Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
+                    dgv_SensorScan.Item(1, bytRow).Value = dgv_SensorScan.Item(1, bytRow).Value & Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
                 Case 3
-                    dgv_SensorScan.Item(3, intPosColumn).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c) + "/"
+                    dgv_SensorScan.Item(3, bytRow).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c) + "/"
                 Case 4
-                    dgv_SensorScan.Item(3, intPosColumn).Value = dgv_SensorScan.Item(3, intPosColumn).Value & Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
-                    'Read completed data log
+                    dgv_SensorScan.Item(3, bytRow).Value = dgv_SensorScan.Item(3, bytRow).Value & Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
+                    'Sensitivity
                 Case 5
-                    dgv_SensorScan.Item(5, intPosColumn).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c) + "/" + Hex(Asc(strRxData.Substring(0, 1))).PadLeft(2, "0"c)
+                    dgv_SensorScan.Item(5, bytRow).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c) + "/" + Hex(Asc(strRxData.Substring(0, 1))).PadLeft(2, "0"c)
 
 
-                    'Threshold values
+                    'Analog values
                 Case 6
-                    dgv_SensorScan.Item(2, intPosColumn).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
-                    bytThreshold1(0) = Asc(strRxData.Substring(1, 1))
+                    dgv_SensorScan.Item(2, bytRow).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
+                    bytAnalog(0) = Asc(strRxData.Substring(1, 1))
 
                 Case 7
-                    dgv_SensorScan.Item(4, intPosColumn).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
-                    bytThreshold1(1) = Asc(strRxData.Substring(1, 1))
+                    dgv_SensorScan.Item(4, bytRow).Value = Hex(Asc(strRxData.Substring(1, 1))).PadLeft(2, "0"c)
+                    bytAnalog(1) = Asc(strRxData.Substring(1, 1))
 
                 Case 8
-                    bytThreshold2(0) = Asc(strRxData.Substring(1, 1))
-                    bytThreshold2(1) = Asc(strRxData.Substring(0, 1))
-                    dgv_SensorScan.Item(6, intPosColumn).Value = Hex(bytThreshold2(0)).PadLeft(2, "0"c) + "/" + Hex(bytThreshold2(1)).PadLeft(2, "0"c)
-                    iCoil1PLow = bytThreshold1(0)
-                    iCoil1PHigh = bytThreshold1(1)
+                    bytBaseline(0) = Asc(strRxData.Substring(1, 1))
+                    bytBaseline(1) = Asc(strRxData.Substring(0, 1))
+                    dgv_SensorScan.Item(6, bytRow).Value = Hex(bytBaseline(0)).PadLeft(2, "0"c) + "/" + Hex(bytBaseline(1)).PadLeft(2, "0"c)
+                    intAnalog1 = bytAnalog(0)
+                    intAnalog2 = bytAnalog(1)
                     blnPassFail = True
                     'Pass fail determination for wheel sensors
-                    If (Math.Abs(iCoil1PLow - bytThreshold2(1)) >= 5) Or (Math.Abs(iCoil1PHigh - bytThreshold2(0)) >= 5) Then
+                    If (Math.Abs(intAnalog1 - bytBaseline(1)) >= 5) Or (Math.Abs(intAnalog2 - bytBaseline(0)) >= 5) Then
                         blnPassFail = False
                     End If
-                    If (iCoil1PLow < &HA8) Or (iCoil1PHigh < &HA8) Then
+                    If (intAnalog1 < &HA8) Or (intAnalog2 < &HA8) Then
                         blnPassFail = False
-                    ElseIf (iCoil1PLow > &HC0) Or (iCoil1PHigh > &HC0) Then
+                    ElseIf (intAnalog1 > &HC0) Or (intAnalog2 > &HC0) Then
                         blnPassFail = False
                     End If
                     If blnPassFail = True Then
                         strRxData = "Passed"
-                        dgv_SensorScan.Item(7, intPosColumn).Style.BackColor = Color.Green
+                        dgv_SensorScan.Item(7, bytRow).Style.BackColor = Color.Green
                     Else
                         strRxData = "Failed"
-                        dgv_SensorScan.Item(7, intPosColumn).Style.BackColor = Color.Red
+                        dgv_SensorScan.Item(7, bytRow).Style.BackColor = Color.Red
                     End If
-                    dgv_SensorScan.Item(7, intPosColumn).Value = strRxData
+                    dgv_SensorScan.Item(7, bytRow).Value = strRxData
                     dgv_SensorScan.Rows(0).Selected = False
             End Select
         Catch ex As Exception
@@ -218,18 +216,16 @@ exitcoil:
     End Sub
 
     Public Sub ScanDiagnose()
-        Dim g_blnSerialError As Boolean
-        Dim indexID As Byte, Rxbytes(3) As Byte, FoundIDs As Byte = 0
+        Dim blnSerialError As Boolean
+        Dim indexID As Byte, Txbytes(3) As Byte, bytRetries As Byte = 0
         Dim strRxData As String = "", strByte As String = ""
-        Dim indx2 As Integer, indx As Integer, soc As SerialCom
+        Dim indx2 As Integer, indx As Integer
         Dim ethernet As EthernetCom
-        Dim blnReadFlag As Boolean = True, strData(8) As String
+        Dim strData(8) As String
         Dim blnCoilEnable As Boolean = True
-        Dim RxD2(5) As Byte
+        Dim bytRJ45Frame(5) As Byte
 
         Try
-            soc = New SerialCom
-
             ethernet = New EthernetCom
 
             If SerialConfig.Protocol = "Serial" Then
@@ -237,10 +233,10 @@ exitcoil:
             ElseIf SerialConfig.Protocol = "Ethernet" Then
                 'Check Ethernat status register for coil enable
                 NetworkConfig.readBytes = 11
-                ' Rxbytes has not been filled yet, so every byte but &HBB is zero. Port and
+                ' Txbytes has not been filled yet, so every byte but &HBB is zero. Port and
                 ' formatstring are not set on this path, so they keep the values NetworkConfig
                 ' already holds.
-                NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(Rxbytes(0)) + Chr(Rxbytes(1)) + Chr(&HBB) + Chr(Rxbytes(3))
+                NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(Txbytes(0)) + Chr(Txbytes(1)) + Chr(&HBB) + Chr(Txbytes(3))
                 strRxData = ethernet.TCPCommunicate(NetworkConfig)
                 ' Only a reply of "00" lets the thresholds be read. A reply that is not two
                 ' characters ends the scan before the grid is cleared.
@@ -276,53 +272,53 @@ exitcoil:
                 Application.DoEvents()
                 If indexID <> &H99 Then
 
-                    Rxbytes(0) = &H2
-                    Rxbytes(1) = indexID
-                    Rxbytes(3) = &H3
+                    Txbytes(0) = &H2
+                    Txbytes(1) = indexID
+                    Txbytes(3) = &H3
 
                     If SerialConfig.Protocol = "Serial" Then
-                        FoundIDs = 0
+                        bytRetries = 0
                         ' Slot n reads the same register in both the serial and Ethernet paths (0
                         ' = &HD5, 1 to 5 = registers 0 to 4, 6 = &HAA, 7 = &HA5, 8 = &H5), because
                         ' FillScanDiagnose picks the grid column by slot.
                         For indx = 0 To 8
                             Select Case indx
                                 Case 0
-                                    'get archived LSB
-                                    Rxbytes(2) = &HD5
+                                    'sensor ID
+                                    Txbytes(2) = &HD5
                                 Case 1, 2, 3, 4, 5
-                                    Rxbytes(2) = indx - 1
+                                    Txbytes(2) = indx - 1
                                 Case 6
-                                    'retrieve coil 1 positive
-                                    Rxbytes(2) = &HAA
+                                    'coil 1 analog value
+                                    Txbytes(2) = &HAA
                                 Case 7
-                                    'retrieve coil 1 negative
-                                    Rxbytes(2) = &HA5
+                                    'coil 2 analog value
+                                    Txbytes(2) = &HA5
                                 Case 8
-                                    'Get E3 TestFlags Register Val
-                                    Rxbytes(2) = &H5
+                                    'baseline
+                                    Txbytes(2) = &H5
 
                             End Select
 
                             If SerialConfig.LineType = "4Pin" Then
-                                SerialConfig.Txbytes = Rxbytes
+                                SerialConfig.Txbytes = Txbytes
                                 SerialConfig.BytesToRead = 4
-                                strRxData = SerialCommunicate(SerialConfig, g_blnSerialError)
-                                If g_blnSerialError = True Then Exit Sub
+                                strRxData = SerialCommunicate(SerialConfig, blnSerialError)
+                                If blnSerialError = True Then Exit Sub
                             ElseIf SerialConfig.LineType = "RJ45" Then
                                 ' The RJ45 line sends the same four-byte request after the unit ID
                                 ' and function code 5. The reply comes back as hex text, two
                                 ' characters per byte, and is turned back into bytes below.
-                                RxD2(0) = SerialConfig.UnitID
-                                RxD2(1) = &H5
-                                RxD2(2) = &H2
-                                RxD2(3) = indexID
-                                RxD2(4) = Rxbytes(2)
-                                RxD2(5) = &H3
-                                SerialConfig.Txbytes = RxD2
+                                bytRJ45Frame(0) = SerialConfig.UnitID
+                                bytRJ45Frame(1) = &H5
+                                bytRJ45Frame(2) = &H2
+                                bytRJ45Frame(3) = indexID
+                                bytRJ45Frame(4) = Txbytes(2)
+                                bytRJ45Frame(5) = &H3
+                                SerialConfig.Txbytes = bytRJ45Frame
                                 SerialConfig.BytesToRead = 10
-                                strRxData = RS232Communicate(SerialConfig, g_blnSerialError)
-                                If g_blnSerialError = True Then Exit Sub
+                                strRxData = RS232Communicate(SerialConfig, blnSerialError)
+                                If blnSerialError = True Then Exit Sub
                                 strByte = strRxData
                                 strRxData = ""
                                 For indx2 = 0 To strByte.Length - 1 Step 2
@@ -336,19 +332,19 @@ exitcoil:
                             ' on. A wrong four-byte reply is not retried: at slot 0 the ID is
                             ' skipped, as it has no row, and a later slot is left empty.
                             If strRxData.Length = 4 Then
-                                If (strRxData.Substring(0, 1) = Chr(Rxbytes(2))) And (strRxData.Substring(3, 1) = Chr(&H3)) Then
-                                    FoundIDs = 0
+                                If (strRxData.Substring(0, 1) = Chr(Txbytes(2))) And (strRxData.Substring(3, 1) = Chr(&H3)) Then
+                                    bytRetries = 0
                                     FillScanDiagnose(indx, strRxData.Substring(1, 2))
                                 ElseIf indx = 0 Then
                                     Exit For
                                 End If
                             Else
                                 ' No reply to slot 0 means no sensor at this ID, so the ID is
-                                ' skipped at once. For later slots, FoundIDs counts retries: the
+                                ' skipped at once. For later slots, bytRetries counts retries: the
                                 ' same slot is asked once more (indx is stepped back) before the
                                 ' ID is given up, which leaves its row partly filled.
-                                If indx = 0 Or FoundIDs >= 1 Then Exit For
-                                FoundIDs += 1
+                                If indx = 0 Or bytRetries >= 1 Then Exit For
+                                bytRetries += 1
                                 indx = indx - 1
                             End If
                             Application.DoEvents()
@@ -372,7 +368,7 @@ exitcoil:
 
                             If (strRxData.Substring(0, 1) = Chr(&HD5)) And (strRxData.Substring(2, 1) = Chr(indexID)) Then
                                 strData(0) = strRxData.Substring(1, 2)
-                                FoundIDs = 0
+                                bytRetries = 0
                                 ' While the zone is enabled and occupied, slots 1 to 4 get two
                                 ' zero bytes each and show as 00/00.
                                 If blnCoilEnable = False Then
@@ -382,7 +378,7 @@ exitcoil:
                                     strData(4) = Chr(0) + Chr(0)
                                 Else
                                     For indx2 = 0 To 3
-                                        NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(2) + Chr(Rxbytes(1)) + Chr(indx2) + Chr(&H3)
+                                        NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(2) + Chr(Txbytes(1)) + Chr(indx2) + Chr(&H3)
                                         strRxData = ethernet.TCPCommunicate(NetworkConfig)
                                         If strRxData = "" Then
                                             Exit Sub
@@ -397,44 +393,43 @@ exitcoil:
 
                                             If (strRxData.Substring(0, 1) = Chr(indx2)) And (strRxData.Substring(3, 1) = Chr(&H3)) Then
                                                 strData(indx2 + 1) = strRxData.Substring(1, 2)
-                                                FoundIDs = 0
+                                                bytRetries = 0
                                             Else
-                                                FoundIDs = FoundIDs + 1
+                                                bytRetries = bytRetries + 1
                                                 indx2 = indx2 - 1
                                             End If
                                         Else
-                                            FoundIDs = FoundIDs + 1
+                                            bytRetries = bytRetries + 1
                                             indx2 = indx2 - 1
                                         End If
                                         ' Two bad replies in a row give up this ID, and any good
                                         ' reply resets the count. indx2 is stepped back so the
                                         ' same register is asked again.
-                                        If FoundIDs >= 2 Then
+                                        If bytRetries >= 2 Then
                                             Exit For
                                         End If
                                     Next
                                 End If
 
-                                'retrieve Coil Threshold values
-                                If FoundIDs < 2 Then
-                                    'retrieve coil threshold values
+                                'retrieve sensitivity, analog values and baseline
+                                If bytRetries < 2 Then
                                     For indx2 = 5 To 8
                                         Select Case indx2
                                             Case 5
-                                                'retreive 1P register
-                                                Rxbytes(2) = 4
+                                                'sensitivity
+                                                Txbytes(2) = 4
                                             Case 6
-                                                'retreive 1N register
-                                                Rxbytes(2) = &HAA
+                                                'coil 1 analog value
+                                                Txbytes(2) = &HAA
                                             Case 7
-                                                'retreive 2P register
-                                                Rxbytes(2) = &HA5
+                                                'coil 2 analog value
+                                                Txbytes(2) = &HA5
                                             Case 8
-                                                'retreive 2N register
-                                                Rxbytes(2) = &H5
+                                                'baseline
+                                                Txbytes(2) = &H5
                                         End Select
 
-                                        NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(Rxbytes(0)) + Chr(Rxbytes(1)) + Chr(Rxbytes(2)) + Chr(Rxbytes(3))
+                                        NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(5) + Chr(Txbytes(0)) + Chr(Txbytes(1)) + Chr(Txbytes(2)) + Chr(Txbytes(3))
                                         strRxData = ethernet.TCPCommunicate(NetworkConfig)
                                         If strRxData = "" Then
                                             Exit Sub
@@ -447,24 +442,24 @@ exitcoil:
                                                 strRxData += Chr(CByte(Val("&h" & strByte.Substring(indx, 2))))
                                             Next
 
-                                            If (strRxData.Substring(0, 1) = Chr(Rxbytes(2))) And (strRxData.Substring(3, 1) = Chr(&H3)) Then
+                                            If (strRxData.Substring(0, 1) = Chr(Txbytes(2))) And (strRxData.Substring(3, 1) = Chr(&H3)) Then
                                                 strData(indx2) = strRxData.Substring(1, 2)
-                                                FoundIDs = 0
+                                                bytRetries = 0
                                             Else
-                                                FoundIDs = FoundIDs + 1
+                                                bytRetries = bytRetries + 1
                                                 indx2 = indx2 - 1
                                             End If
                                         Else
-                                            FoundIDs = FoundIDs + 1
+                                            bytRetries = bytRetries + 1
                                             indx2 = indx2 - 1
                                         End If
-                                        If FoundIDs >= 2 Then
+                                        If bytRetries >= 2 Then
                                             Exit For
                                         End If
                                     Next
                                     ' Rows are added only after all nine slots are read, so a
                                     ' given-up ID leaves no row here, unlike on the serial path.
-                                    If FoundIDs < 2 Then
+                                    If bytRetries < 2 Then
                                         For indx2 = 0 To 8
                                             FillScanDiagnose(indx2, strData(indx2))
                                             Application.DoEvents()
