@@ -10,7 +10,7 @@ Partial Public Class fclsFormMain
         Dim blnReadOK, blnDataValidated As Boolean
         ' Request frame: STX (&H2), sensor ID, value code, ETX (&H3). Only index 2 changes between
         ' requests.
-        Dim strTxData(3) As Byte
+        Dim bytTxData(3) As Byte
         Dim bytLoopCounter As Byte
         Dim strModbusString As String
         Dim g As Integer
@@ -20,7 +20,7 @@ Partial Public Class fclsFormMain
             bytLoopCounter = 0
             Dim objEthernetCom As New EthernetCom
             Dim blnFlg As Boolean = False
-            Dim Address(5) As Byte
+            Dim bytRJ45Frame(5) As Byte
             If Me.SerialConfig.Protocol = "Serial" Then
                 If WheelSensorSerialConfig() = False Then
                     Exit Sub
@@ -28,9 +28,9 @@ Partial Public Class fclsFormMain
             End If
 
 
-            strTxData(0) = &H2
-            strTxData(1) = bytIDnum
-            strTxData(3) = &H3
+            bytTxData(0) = &H2
+            bytTxData(1) = bytIDnum
+            bytTxData(3) = &H3
             btnStopAll.Enabled = True
             If Me.SerialConfig.Protocol = "Serial" Then
 
@@ -47,15 +47,15 @@ Partial Public Class fclsFormMain
                             Application.DoEvents()
                             Select Case g
                                 Case 0 To 5
-                                    strTxData(2) = g
+                                    bytTxData(2) = g
                                 Case Is = 6
-                                    strTxData(2) = &HAA
+                                    bytTxData(2) = &HAA
                                 Case Is = 7
-                                    strTxData(2) = &HA5
+                                    bytTxData(2) = &HA5
                                 Case Is = 8
-                                    strTxData(2) = &HAD
+                                    bytTxData(2) = &HAD
                             End Select
-                            Me.SerialConfig.Txbytes = strTxData
+                            Me.SerialConfig.Txbytes = bytTxData
                             blnDataValidated = False
                             strRxdata = SerialCommunicate(Me.SerialConfig, blnFlg)
                             If blnFlg Then
@@ -67,7 +67,7 @@ Partial Public Class fclsFormMain
                                 ' A reply is valid only if it is exactly 4 characters, echoes the
                                 ' requested code first and ends with ETX. Characters 1 and 2 carry
                                 ' the value.
-                                If (strRxdata.Substring(0, 1) = Chr(strTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
+                                If (strRxdata.Substring(0, 1) = Chr(bytTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
                                     blnDataValidated = True
                                     bytLoopCounter = 0
                                     FillSensorDetails(g, strRxdata.Substring(1, 2))
@@ -107,13 +107,13 @@ Partial Public Class fclsFormMain
                     'Threshold Values cannot be overwritten while Zone is enabled
                     'Get Analog Status
 
-                    Address(0) = SerialConfig.UnitID
-                    Address(1) = &H5
-                    Address(2) = strTxData(0)
-                    Address(3) = strTxData(1)
-                    Address(4) = &HBB
-                    Address(5) = strTxData(3)
-                    Me.SerialConfig.Txbytes = Address
+                    bytRJ45Frame(0) = SerialConfig.UnitID
+                    bytRJ45Frame(1) = &H5
+                    bytRJ45Frame(2) = bytTxData(0)
+                    bytRJ45Frame(3) = bytTxData(1)
+                    bytRJ45Frame(4) = &HBB
+                    bytRJ45Frame(5) = bytTxData(3)
+                    Me.SerialConfig.Txbytes = bytRJ45Frame
                     Me.SerialConfig.BytesToRead = 7
                     ' Status request: unit ID, &H5, then the frame with code &HBB. This reply is
                     ' compared as a 2-character string without hex decoding.
@@ -145,14 +145,14 @@ Partial Public Class fclsFormMain
                                 g_blnLoopControl = False
                                 Exit Sub
                             End If
-                            strTxData(2) = g
-                            Address(0) = SerialConfig.UnitID
-                            Address(1) = &H5
-                            Address(2) = strTxData(0)
-                            Address(3) = strTxData(1)
-                            Address(4) = strTxData(2)
-                            Address(5) = strTxData(3)
-                            Me.SerialConfig.Txbytes = Address
+                            bytTxData(2) = g
+                            bytRJ45Frame(0) = SerialConfig.UnitID
+                            bytRJ45Frame(1) = &H5
+                            bytRJ45Frame(2) = bytTxData(0)
+                            bytRJ45Frame(3) = bytTxData(1)
+                            bytRJ45Frame(4) = bytTxData(2)
+                            bytRJ45Frame(5) = bytTxData(3)
+                            Me.SerialConfig.Txbytes = bytRJ45Frame
                             Me.SerialConfig.BytesToRead = 10
                             strRxdata = RS232Communicate(Me.SerialConfig, blnFlg)
                             If blnFlg Then
@@ -173,7 +173,7 @@ Partial Public Class fclsFormMain
                                 strRxdata &= Chr(CByte(Val("&h" & strModbusString.Substring(i, 2))))
                             Next
                             If strRxdata.Length = 4 Then
-                                If (strRxdata.Substring(0, 1) = Chr(strTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
+                                If (strRxdata.Substring(0, 1) = Chr(bytTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
                                     bytLoopCounter = 0
                                     FillSensorDetails(g, strRxdata.Substring(1, 2))
                                 Else
@@ -197,15 +197,15 @@ Partial Public Class fclsFormMain
                             Application.DoEvents()
                             Select Case g
                                 Case Is = 4
-                                    strTxData(2) = 4
+                                    bytTxData(2) = 4
                                 Case Is = 5
-                                    strTxData(2) = 5
+                                    bytTxData(2) = 5
                                 Case Is = 6
-                                    strTxData(2) = &HAA
+                                    bytTxData(2) = &HAA
                                 Case Is = 7
-                                    strTxData(2) = &HA5
+                                    bytTxData(2) = &HA5
                                 Case Is = 8
-                                    strTxData(2) = &HAD
+                                    bytTxData(2) = &HAD
                             End Select
                             'Check Comms
                             If bytLoopCounter >= 2 Then
@@ -217,13 +217,13 @@ Partial Public Class fclsFormMain
                             ' blnReadNow is True at g = 4 on every pass, and g >= 5 covers the
                             ' rest. So every code from 4 to 8 is requested on each pass.
                             If blnReadNow = True Or g >= 5 Then
-                                Address(0) = SerialConfig.UnitID
-                                Address(1) = &H5
-                                Address(2) = strTxData(0)
-                                Address(3) = strTxData(1)
-                                Address(4) = strTxData(2)
-                                Address(5) = strTxData(3)
-                                Me.SerialConfig.Txbytes = Address
+                                bytRJ45Frame(0) = SerialConfig.UnitID
+                                bytRJ45Frame(1) = &H5
+                                bytRJ45Frame(2) = bytTxData(0)
+                                bytRJ45Frame(3) = bytTxData(1)
+                                bytRJ45Frame(4) = bytTxData(2)
+                                bytRJ45Frame(5) = bytTxData(3)
+                                Me.SerialConfig.Txbytes = bytRJ45Frame
                                 Me.SerialConfig.BytesToRead = 10
                                 strRxdata = RS232Communicate(Me.SerialConfig, blnFlg)
 
@@ -244,7 +244,7 @@ Partial Public Class fclsFormMain
                                     strRxdata &= Chr(CByte(Val("&h" & strModbusString.Substring(i, 2))))
                                 Next
                                 If strRxdata.Length = 4 Then
-                                    If (strRxdata.Substring(0, 1) = Chr(strTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
+                                    If (strRxdata.Substring(0, 1) = Chr(bytTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
                                         bytLoopCounter = 0
                                         blnReadNow = False
                                         FillSensorDetails(g, strRxdata.Substring(1, 2))
@@ -270,7 +270,7 @@ Partial Public Class fclsFormMain
                 ' Modbus TCP header: transaction ID 1, protocol ID 0, then length 6 for the bytes
                 ' that follow. Those are unit ID 255, function &H5 and the 4-byte frame with code
                 ' &HBB.
-                Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H5) & Chr(strTxData(0)) & Chr(strTxData(1)) & Chr(&HBB) & Chr(strTxData(3))
+                Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H5) & Chr(bytTxData(0)) & Chr(bytTxData(1)) & Chr(&HBB) & Chr(bytTxData(3))
                 strRxdata = objEthernetCom.TCPCommunicate(Me.NetworkConfig)
                 If strRxdata.Length = 2 Then
                     'Zone Status
@@ -295,8 +295,8 @@ Partial Public Class fclsFormMain
                             g_blnLoopControl = False
                             Exit Sub
                         End If
-                        strTxData(2) = g
-                        Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H5) & Chr(strTxData(0)) & Chr(strTxData(1)) & Chr(strTxData(2)) & Chr(strTxData(3))
+                        bytTxData(2) = g
+                        Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H5) & Chr(bytTxData(0)) & Chr(bytTxData(1)) & Chr(bytTxData(2)) & Chr(bytTxData(3))
 
                         strRxdata = objEthernetCom.TCPCommunicate(Me.NetworkConfig)
                         ' An empty reply ends the read without a message.
@@ -312,7 +312,7 @@ Partial Public Class fclsFormMain
                             strRxdata &= Chr(CByte(Val("&h" & strModbusString.Substring(i, 2))))
                         Next
                         If strRxdata.Length = 4 Then
-                            If (strRxdata.Substring(0, 1) = Chr(strTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
+                            If (strRxdata.Substring(0, 1) = Chr(bytTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
                                 bytLoopCounter = 0
                                 FillSensorDetails(g, strRxdata.Substring(1, 2))
                             Else
@@ -331,15 +331,15 @@ Partial Public Class fclsFormMain
                         Application.DoEvents()
                         Select Case g
                             Case Is = 4
-                                strTxData(2) = 4
+                                bytTxData(2) = 4
                             Case Is = 5
-                                strTxData(2) = 5
+                                bytTxData(2) = 5
                             Case Is = 6
-                                strTxData(2) = &HAA
+                                bytTxData(2) = &HAA
                             Case Is = 7
-                                strTxData(2) = &HA5
+                                bytTxData(2) = &HA5
                             Case Is = 8
-                                strTxData(2) = &HAD
+                                bytTxData(2) = &HAD
                         End Select
 
                         'Check Comms
@@ -350,7 +350,7 @@ Partial Public Class fclsFormMain
                         End If
 
                         If blnReadNow = True Or g >= 5 Then
-                            Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H5) & Chr(strTxData(0)) & Chr(strTxData(1)) & Chr(strTxData(2)) & Chr(strTxData(3))
+                            Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H5) & Chr(bytTxData(0)) & Chr(bytTxData(1)) & Chr(bytTxData(2)) & Chr(bytTxData(3))
 
                             strRxdata = objEthernetCom.TCPCommunicate(Me.NetworkConfig)
                             If strRxdata = "" Then Exit Sub
@@ -364,7 +364,7 @@ Partial Public Class fclsFormMain
                                 strRxdata &= Chr(CByte(Val("&h" & strModbusString.Substring(i, 2))))
                             Next
                             If strRxdata.Length = 4 Then
-                                If (strRxdata.Substring(0, 1) = Chr(strTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
+                                If (strRxdata.Substring(0, 1) = Chr(bytTxData(2))) And (strRxdata.Substring(3, 1) = Chr(&H3)) Then
                                     bytLoopCounter = 0
                                     blnReadNow = False
                                     FillSensorDetails(g, strRxdata.Substring(1, 2))
@@ -399,9 +399,9 @@ Partial Public Class fclsFormMain
     ''' </summary>
     Private Sub btnSendID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendID.Click
         Dim blnFlg As Boolean
-        Dim txdrgsID(6) As Byte
+        Dim bytIDFrame(6) As Byte
         Dim strResponse As String = ""
-        Dim blnAddresType5 As Boolean = False
+        Dim blnIDChanged As Boolean = False
         Dim strModbusString As String
         strModbusString = ""
         Try
@@ -426,22 +426,22 @@ Partial Public Class fclsFormMain
 
 
             Dim i As Integer
-            txdrgsID(0) = &H2
+            bytIDFrame(0) = &H2
             ' The text is converted implicitly to Byte. Non-numeric text or a value outside 0 to
             ' 255 throws, which ends up as the error message in Finally.
-            txdrgsID(1) = txtIdNum.Text
-            txdrgsID(2) = &HD5
-            txdrgsID(3) = &H2E
-            txdrgsID(4) = 0
-            txdrgsID(5) = txtNewIDNum.Text
-            txdrgsID(6) = &H3
+            bytIDFrame(1) = txtIdNum.Text
+            bytIDFrame(2) = &HD5
+            bytIDFrame(3) = &H2E
+            bytIDFrame(4) = 0
+            bytIDFrame(5) = txtNewIDNum.Text
+            bytIDFrame(6) = &H3
             txtProgress.Text = "Writing new ID Number"
 
             If Me.SerialConfig.Protocol = "Serial" Then
                 If Me.SerialConfig.LineType = "4Pin" Then
                     ' The full 7-byte frame is sent as is. The reply is compared without hex
                     ' decoding.
-                    Me.SerialConfig.Txbytes = txdrgsID
+                    Me.SerialConfig.Txbytes = bytIDFrame
                     Me.SerialConfig.BytesToRead = 4
                     strResponse = SerialCommunicate(Me.SerialConfig, blnFlg)
                 ElseIf Me.SerialConfig.LineType = "RJ45" Then
@@ -450,10 +450,10 @@ Partial Public Class fclsFormMain
                     Dim bytes(5) As Byte
                     bytes(0) = SerialConfig.UnitID
                     bytes(1) = &H6
-                    bytes(2) = txdrgsID(1)
-                    bytes(3) = txdrgsID(2)
-                    bytes(4) = txdrgsID(4)
-                    bytes(5) = txdrgsID(5)
+                    bytes(2) = bytIDFrame(1)
+                    bytes(3) = bytIDFrame(2)
+                    bytes(4) = bytIDFrame(4)
+                    bytes(5) = bytIDFrame(5)
                     Me.SerialConfig.Txbytes = bytes
                     Me.SerialConfig.BytesToRead = 10
                     strResponse = RS232Communicate(Me.SerialConfig, blnFlg)
@@ -477,7 +477,7 @@ Partial Public Class fclsFormMain
                 Me.NetworkConfig.formatstring = True
                 ' Same header as the reads, with length 6. It is followed by unit 255, function
                 ' &H6, old ID, &HD5, 0 and the new ID.
-                Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H6) & Chr(txdrgsID(1)) & Chr(txdrgsID(2)) & Chr(txdrgsID(4)) & Chr(txdrgsID(5))
+                Me.NetworkConfig.strTxData = Chr(&H0) & Chr(&H1) & Chr(&H0) & Chr(&H0) & Chr(&H0) & Chr(&H6) & Chr(255) & Chr(&H6) & Chr(bytIDFrame(1)) & Chr(bytIDFrame(2)) & Chr(bytIDFrame(4)) & Chr(bytIDFrame(5))
 
                 strResponse = objEthernetCom.TCPCommunicate(Me.NetworkConfig)
 
@@ -494,10 +494,10 @@ Partial Public Class fclsFormMain
             ' Success requires a 4-character reply: &HD5 first, the new ID third and ETX last. The
             ' second character is not checked.
             If strResponse.Length = 4 Then
-                If strResponse.Substring(0, 1) = Chr(&HD5) And (strResponse.Substring(2, 1) = Chr(txdrgsID(5))) And strResponse.Substring(3, 1) = Chr(&H3) Then
+                If strResponse.Substring(0, 1) = Chr(&HD5) And (strResponse.Substring(2, 1) = Chr(bytIDFrame(5))) And strResponse.Substring(3, 1) = Chr(&H3) Then
                     ' "00" pads the IDs, so ID 7 shows as "07".
-                    txtProgress.Text = "Sensor ID " & txdrgsID(1).ToString("00") & " Changed To " & txdrgsID(5).ToString("00")
-                    blnAddresType5 = True
+                    txtProgress.Text = "Sensor ID " & bytIDFrame(1).ToString("00") & " Changed To " & bytIDFrame(5).ToString("00")
+                    blnIDChanged = True
                 End If
             End If
 
@@ -506,7 +506,7 @@ Partial Public Class fclsFormMain
             If Me.SerialPort1.IsOpen = True Then Me.SerialPort1.Close()
             ' Any exit without a confirming reply, including exceptions and early exits, reports
             ' failure.
-            If blnAddresType5 = False Then
+            If blnIDChanged = False Then
                 txtProgress.Text = "Error: ID Number change unsuccessful"
             End If
             EnableWheelSensorButtons()
