@@ -55,7 +55,7 @@ Partial Public Class fclsFormMain
 
                 ' The code is padded to four hex digits, for example 1 gives "0001" and 32786
                 ' gives "8012". The back-fill matches on this exact text.
-                strEvent(0) = Hex(intFWVersion).PadLeft(4, "0"c).ToString
+                strEvent(0) = Hex(intFWVersion).PadLeft(4, "0"c)
                 strEvent(4) = strRxdata.Substring(intByteIndex + 20, 2) & " / " & strRxdata.Substring(intByteIndex + 22, 2) 'checksum
                 byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 18, 2))
                 ' Only the top two bits of this byte are used, scaled to 0, 25, 50 or 75 as the
@@ -137,7 +137,7 @@ Partial Public Class fclsFormMain
                         clrbackcolor = Color.Lavender
                     Case 4, 5, 20, 21, 22, 23    'count up from zero, count down to zero, count down from zero, count up to zero, count down through zero, count up through zero
                         strAlpha = "Zone " & strRxdata.Substring(intByteIndex + 24, 2) 'Zone
-                        byteprevCnt = CInt(Val("&h" & strRxdata.Substring(intByteIndex + 26, 2)))     'Sensor ID
+                        byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 26, 2))     'Sensor ID
                         strAlpha = strAlpha & Space(3) & "Sensor ID " & byteprevCnt.ToString("00")
                         strEvent(3) = strAlpha
 
@@ -162,7 +162,7 @@ Partial Public Class fclsFormMain
                         End If
                     Case 8, 7    'Wheel Compensation(8);Zone Fault(7)
                         strAlpha = "Zone " & strRxdata.Substring(intByteIndex + 24, 2) 'Zone
-                        byteprevCnt = CInt(Val("&h" & strRxdata.Substring(intByteIndex + 26, 2)))     'Sensor ID
+                        byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 26, 2))     'Sensor ID
                         strAlpha = strAlpha & Space(3) & "Sensor ID " & byteprevCnt.ToString("00")
                         If intFWVersion = 8 Then    'wheel compensation
                             strEvent(1) = "Wheel Compensation"
@@ -227,7 +227,7 @@ Partial Public Class fclsFormMain
                         Else
                             strAlpha = "Auto-Line Normal"
                         End If
-                        byteprevCnt = CInt(Val("&h" & strRxdata.Substring(intByteIndex + 24, 2)))     'Sensor ID
+                        byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 24, 2))     'Sensor ID
                         strAlpha = "Sensor ID " & byteprevCnt.ToString("00") & "  " & strAlpha
                         strEvent(3) = strAlpha
                         clrbackcolor = Color.White
@@ -359,7 +359,7 @@ Partial Public Class fclsFormMain
                                 End Select
                             End If
                         Next
-                        byteprevCnt = CInt(Val("&h" & strRxdata.Substring(intByteIndex + 26, 2)))
+                        byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 26, 2))
                         strEvent(3) = "Zone " & strRxdata.Substring(intByteIndex + 24, 2) & "   Sensor ID " & byteprevCnt.ToString("00") & " " & strAlpha
                         strEvent(4) = ""
                         clrbackcolor = Color.MistyRose
@@ -382,7 +382,7 @@ Partial Public Class fclsFormMain
                     Case 32786 'zone sample data
                         strEvent(1) = "Collect Data"
                         strEvent(2) = strLastDateTime
-                        byteprevCnt = CInt(Val("&h" & strRxdata.Substring(intByteIndex + 6, 2)))      'Sensor ID
+                        byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 6, 2))      'Sensor ID
                         strAlpha = "Zone " & strRxdata.Substring(intByteIndex + 4, 2) & " Sensor ID " & byteprevCnt.ToString("00") & " "
                         strAlpha = strAlpha & "Sensitivity " & strRxdata.Substring(intByteIndex + 8, 2) & "/" & strRxdata.Substring(intByteIndex + 10, 2) & " "
                         strAlpha = strAlpha & "Baseline " & strRxdata.Substring(intByteIndex + 12, 2) & "/" & strRxdata.Substring(intByteIndex + 14, 2) & " "
@@ -421,7 +421,7 @@ Partial Public Class fclsFormMain
                     Case 32775 'Sensor Modules Communication Info data
                         strEvent(1) = "Sensor Communication Data"
                         strAlpha = "Zone " & strRxdata.Substring(intByteIndex + 24, 2) 'Zone
-                        byteprevCnt = CInt(Val("&h" & strRxdata.Substring(intByteIndex + 26, 2)))     'Sensor ID
+                        byteprevCnt = Val("&h" & strRxdata.Substring(intByteIndex + 26, 2))     'Sensor ID
                         strAlpha = strAlpha & Space(3) & "Sensor ID " & byteprevCnt.ToString("00")
                         strAlpha = strAlpha & " Frame errors: " & CInt(Val("&h" & strRxdata.Substring(intByteIndex + 28, 2))).ToString("00") & " Unresponsive retries :" & CInt(Val("&h" & strRxdata.Substring(intByteIndex + 30, 2))).ToString("00")
                         strEvent(3) = strAlpha

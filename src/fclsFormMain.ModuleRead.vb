@@ -78,7 +78,7 @@ Partial Public Class fclsFormMain
                 bytMinor = Val("&h" & strData.Substring(4, 2))
                 ' For example 0x01, 0x12 gives 274. The feature checks against 272, 274 and 275
                 ' compare this combined number.
-                g_intCurrentFirmVersion = (CInt(bytMajor) * 256) + CInt(bytMinor)
+                g_intCurrentFirmVersion = (bytMajor * 256) + bytMinor
 
                 Dim combo As DataGridViewComboBoxCell
                 combo = New DataGridViewComboBoxCell()
@@ -199,7 +199,7 @@ Partial Public Class fclsFormMain
 
                     bytMajor = Val("&h" & strData.Substring(0, 2))
                     bytMinor = Val("&h" & strData.Substring(2, 2))
-                    intWheelCompTime = CInt(bytMajor) * 256 + CInt(bytMinor)
+                    intWheelCompTime = bytMajor * 256 + bytMinor
                     ' The register counts 5 ms steps, for example 6000 gives 30 seconds. The
                     ' Double result is rounded when stored in the Integer.
                     intWheelCompTime = intWheelCompTime * 0.005
@@ -368,7 +368,7 @@ Partial Public Class fclsFormMain
             Dim bytMajor, bytMinor As Byte
             bytMajor = Val("&h" & strData.Substring(2, 2))
             bytMinor = Val("&h" & strData.Substring(4, 2))
-            g_intCurrentFirmVersion = (CInt(bytMajor) * 256) + CInt(bytMinor)
+            g_intCurrentFirmVersion = (bytMajor * 256) + bytMinor
 
             If g_intCurrentFirmVersion >= 275 Then
                 NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & _
@@ -460,7 +460,7 @@ Partial Public Class fclsFormMain
                 If strData.Length <> 4 Then Exit Sub
                 bytMajor = Val("&h" & strData.Substring(0, 2))
                 bytMinor = Val("&h" & strData.Substring(2, 2))
-                intWheelCompTime = CInt(bytMajor) * 256 + CInt(bytMinor)
+                intWheelCompTime = bytMajor * 256 + bytMinor
                 intWheelCompTime = intWheelCompTime * 0.005
             Else
                 intWheelCompTime = 30

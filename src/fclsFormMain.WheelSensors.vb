@@ -96,7 +96,7 @@ Partial Public Class fclsFormMain
                     ' Modbus TCP header: transaction 1, protocol 0, and length 6 for the six bytes
                     ' from unit 255 on. Then comes function 6 with the same four bytes as the RJ45
                     ' request. Port 502 is the Modbus TCP port.
-                    NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(6) + Chr(CInt(Txbytes(1))) + Chr(CInt(Txbytes(2))) + Chr(CInt(Txbytes(4))) + Chr(CInt(Txbytes(5)))
+                    NetworkConfig.strTxData = Chr(0) + Chr(1) + Chr(0) + Chr(0) + Chr(0) + Chr(6) + Chr(255) + Chr(6) + Chr(Txbytes(1)) + Chr(Txbytes(2)) + Chr(Txbytes(4)) + Chr(Txbytes(5))
                     strRxData = ethernet.TCPCommunicate(NetworkConfig)
                     If strRxData = "" Then GoTo exitcoil
                     strByte = strRxData
