@@ -3,16 +3,11 @@ Imports System.Text
 
 
 ''' <summary>
-''' Holds serial connection settings only. Nothing is checked on set, so any port name or baud rate
-''' is stored as given.
+''' Holds the serial connection settings.
 ''' </summary>
 Public Class SerialConfig
 
 #Region "Variables"
-    ''' <summary>
-    ''' These fields are public and each property only passes through to one of them, so writing the
-    ''' field or the property changes the same value.
-    ''' </summary>
     Public _BytesToRead As Int32
     Public _SerialPort As SerialPort
     Public _TxBytes() As Byte
@@ -44,10 +39,6 @@ Public Class SerialConfig
             _SerialPort = value
         End Set
     End Property
-    ''' <summary>
-    ''' Typed as Array but stored as Byte(). Assigning an array of any other element type fails with
-    ''' an InvalidCastException. The getter returns the stored array itself, not a copy.
-    ''' </summary>
     Public Property Txbytes() As Array
         Get
             Return _TxBytes
@@ -90,9 +81,6 @@ Public Class SerialConfig
             _Baud = value
         End Set
     End Property
-    ''' <summary>
-    ''' A Byte holds 0 to 255, so a larger count overflows when converted.
-    ''' </summary>
     Public Property Retrys() As Byte
         Get
             Return _Retrys

@@ -5,28 +5,13 @@ Partial Public Class fclsFormMain
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Fields created and wired by the Windows Form Designer. Friend WithEvents lets the Handles
-    ''' clauses in every part of this partial class bind to each control. The designer rewrites
-    ''' these declarations when the form is edited, so hand changes to them can be lost.
-    ''' </summary>
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEthernet As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuComSetup As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
-    ''' <summary>
-    ''' SerialPort raises DataReceived on a worker thread, not the UI thread. Any handler that
-    ''' updates controls on this form must marshal the call with Invoke or BeginInvoke, or Windows
-    ''' Forms throws a cross-thread exception.
-    ''' </summary>
     Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
     Friend WithEvents dlgSaveFile As System.Windows.Forms.SaveFileDialog
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread. Tick handlers can touch controls
-    ''' directly, but the form does not repaint or take input until each handler returns. Ticks
-    ''' never overlap one another.
-    ''' </summary>
     Friend WithEvents tmrTimer As System.Windows.Forms.Timer
     Friend WithEvents mnuSerial As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUpgrade As System.Windows.Forms.ToolStripMenuItem
@@ -42,10 +27,6 @@ Partial Public Class fclsFormMain
     Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents pnlZoneCounts As System.Windows.Forms.Panel
-    ''' <summary>
-    ''' Two sets of four count boxes, with and without the trailing 1. Keep the zone numbers aligned
-    ''' when wiring one set to the other.
-    ''' </summary>
     Friend WithEvents txtZone1Count1 As System.Windows.Forms.TextBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents txtZone2Count1 As System.Windows.Forms.TextBox
@@ -68,10 +49,6 @@ Partial Public Class fclsFormMain
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents Label19 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Declaration order has no bearing on where these indicators appear or on tab order. Both come
-    ''' from the properties set on each control.
-    ''' </summary>
     Friend WithEvents picOutput0 As System.Windows.Forms.PictureBox
     Friend WithEvents picOutput1 As System.Windows.Forms.PictureBox
     Friend WithEvents picOutput2 As System.Windows.Forms.PictureBox
@@ -82,10 +59,6 @@ Partial Public Class fclsFormMain
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents picOutput7 As System.Windows.Forms.PictureBox
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' The input indicators run 0 to 7, eight in all, and are declared out of numeric order. Code
-    ''' that maps a bit position to one of these boxes must cover all eight names.
-    ''' </summary>
     Friend WithEvents picInput0 As System.Windows.Forms.PictureBox
     Friend WithEvents picInput7 As System.Windows.Forms.PictureBox
     Friend WithEvents picInput1 As System.Windows.Forms.PictureBox
@@ -166,10 +139,6 @@ Partial Public Class fclsFormMain
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents grpButtons As System.Windows.Forms.GroupBox
-    ''' <summary>
-    ''' Grid columns are declared separately below, as clm_IPAddress and clm_Name. Code that reads
-    ''' cells by column name depends on those names.
-    ''' </summary>
     Friend WithEvents dgv_Addresses As System.Windows.Forms.DataGridView
     Friend WithEvents clm_IPAddress As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents clm_Name As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -239,9 +208,6 @@ Partial Public Class fclsFormMain
     Friend WithEvents tsdd_toExcel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsdd_toText As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsdd_toCSVFile As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' Declared next to lblClear and lblCount. Each label's text is set only where code assigns it.
-    ''' </summary>
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents lblClear As System.Windows.Forms.Label
     Friend WithEvents tsb_Stop As System.Windows.Forms.ToolStripButton
@@ -282,10 +248,6 @@ Partial Public Class fclsFormMain
     Friend WithEvents stsDetails As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents tsbReadModule As System.Windows.Forms.ToolStripButton
-    ''' <summary>
-    ''' Column fields for the sensor scan grid. Cells can be read by these names or by index. If the
-    ''' columns are reordered, index-based reads shift, but name-based reads do not.
-    ''' </summary>
     Friend WithEvents clmID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents clmThreshold_1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents clm_Ana1 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -302,19 +264,10 @@ Partial Public Class fclsFormMain
     Friend WithEvents clmSensorID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents mnuSupportSite As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' Boolean fields read False and String fields read Nothing until assigned. They are Public, so
-    ''' any code holding a reference to this form can read or change them directly. Nothing here
-    ''' guards them against concurrent access from another thread.
-    ''' </summary>
     Public blnReceived As Boolean
     Public blnfirstmonitor As Boolean
     Public strRxdata As String
     Public gblIPSelect As String 'Connected IP Address
-    ''' <summary>
-    ''' The array has no bounds until it is ReDim'd or assigned. Until then it is Nothing, and
-    ''' indexing it throws a NullReferenceException.
-    ''' </summary>
     Public gblIPPort() As Integer
     Public intSelectedZone As Integer
     Public gblSerialRxD As Boolean
@@ -331,34 +284,17 @@ Partial Public Class fclsFormMain
 
     ' Network Address
     Public LocalIP As System.Net.IPAddress
-    ''' <summary>
-    ''' Byte holds only 0 to 255. With the default overflow checks, assigning a value outside that
-    ''' range throws an OverflowException instead of wrapping.
-    ''' </summary>
     Public g_bytSetup As Byte
-    ''' <summary>
-    ''' Same 0 to 255 range as g_bytSetup. It reads 0 until assigned.
-    ''' </summary>
     Public bytTimerFunction As Byte
 
-    ''' <summary>
-    ''' Nothing until assigned. The VB = operator treats Nothing and an empty string as equal, but
-    ''' .Equals called on Nothing throws.
-    ''' </summary>
     Public gstrEncoding As String
     Public g_blnIPSelected As Boolean 'True if any unit is selected
     Public gblSrlSelected As Boolean
     Public g_DontShow As Boolean
     Public g_blnSensorMonitor As Boolean
     Public g_blnLoopControl As Boolean
-    ''' <summary>
-    ''' Reads 0 until assigned, so any version comparison made before then sees 0.
-    ''' </summary>
     Public g_intCurrentFirmVersion As Integer
     Public g_blnOpening As Boolean
-    ''' <summary>
-    ''' Reads 0.0 until assigned.
-    ''' </summary>
     Public g_dblDelay As Double
 
     Public g_osName As String
@@ -366,18 +302,9 @@ Partial Public Class fclsFormMain
 
     Public g_blnAutoDetect As Boolean
 
-    ''' <summary>
-    ''' Each config field shares its name with its type. Inside this class the name resolves to the
-    ''' field, which is Nothing until an instance is assigned.
-    ''' </summary>
     Public NetworkConfig As NetworkConfig
     Public SerialConfig As SerialConfig
 
-    ''' <summary>
-    ''' WithEvents ties the Handles clauses in this class to whatever instance the field holds.
-    ''' Assigning a new instance moves the handlers to it, and setting the field to Nothing detaches
-    ''' them. No events arrive while it is Nothing.
-    ''' </summary>
     Private WithEvents _EthernetCom As EthernetCom
 
 End Class
