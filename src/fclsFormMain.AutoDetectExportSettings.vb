@@ -14,8 +14,7 @@ Partial Public Class fclsFormMain
     ''' </summary>
     Public Sub SensorAutoDetect()
         Dim blnExit As Boolean = False
-        Dim EthernetCom As MM4ZProgrammer.EthernetCom
-        Dim blnError As Boolean
+        Dim objEthernetCom As EthernetCom
         Dim bytscan(3) As Byte 'byte array Just to scan for the sensors
         Dim intID As Byte 'id to be checked
         Dim strResp As String
@@ -24,8 +23,7 @@ Partial Public Class fclsFormMain
         Dim bytRS485SensorScanCMD(5) As Byte ' Serial sensor scan command
         Dim ints As Integer
         Try
-            blnError = True
-            EthernetCom = New MM4ZProgrammer.EthernetCom
+            objEthernetCom = New EthernetCom
             'Create the unit id
             If Me.SerialConfig.Protocol = "Serial" Then
                 ' This Exit Sub is inside the Try, so Finally still closes the port and re-enables
@@ -96,7 +94,7 @@ Partial Public Class fclsFormMain
                         End If
                     ElseIf Me.SerialConfig.Protocol = "Ethernet" Then
                         'Check network config and ensure that IP isnt null before attempting connection
-                        If EthernetCom.CheckNetworkConfig(Me.NetworkConfig) = False Then
+                        If objEthernetCom.CheckNetworkConfig(Me.NetworkConfig) = False Then
                             Exit Sub
                         End If
                         Me.NetworkConfig.readBytes = 14
@@ -107,7 +105,7 @@ Partial Public Class fclsFormMain
                         ' bytes.
                         Me.NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(6) & Chr(255) & Chr(5) & Chr(bytscan(0)) & Chr(intID) & Chr(bytscan(2)) & Chr(bytscan(3))
                         ' so can decode HEX string:
-                        strRxdata = EthernetCom.TCPCommunicate(Me.NetworkConfig)
+                        strRxdata = objEthernetCom.TCPCommunicate(Me.NetworkConfig)
                         ' no reply if invalid ID: go on to the next
                         If strRxdata = "" Then Continue For
                         strResp = strRxdata

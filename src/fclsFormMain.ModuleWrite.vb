@@ -70,7 +70,7 @@ Partial Public Class fclsFormMain
 			bytWcTime = CByte(CInt(dgv_EthernetConfig.Item(1, 4).Value))  'Unit ID
 
 			For bytCount = 0 To 1
-				'If Network config write fails, return error
+				'If the unit ID or flags write fails, stop
 				Select Case bytCount
 					Case 0
 						NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(7) & Chr(255) & Chr(16) & Chr(1) & vbNullChar & vbNullChar & Chr(1) & Chr(bytWcTime)
@@ -171,8 +171,8 @@ Partial Public Class fclsFormMain
 	End Sub
 	Public Sub WriteSerial()
 		Dim bytModuleDataConfig As Byte, bytModuleAddress As Byte
-		Dim readBytes() As Byte = New Byte(6) {}, cmdCOM As New SerialCom
-		Dim TimeOut As Boolean
+		Dim bytTxData() As Byte = New Byte(6) {}, cmdCOM As New SerialCom
+		Dim blnCommError As Boolean
 		Dim strExtra As String = ""
 		Dim ModulesGood As Boolean = False, intWcTime As Integer
 		Dim bytCount1 As Integer
@@ -200,24 +200,24 @@ Partial Public Class fclsFormMain
 			SerialPort1.BaudRate = 19200 'Set baud to 19200 to write module address
 			SerialConfig.BytesToRead = 7
 			For bytCount1 = 0 To 1
-				readBytes(0) = SerialConfig.UnitID
-				readBytes(1) = 16
-				readBytes(2) = 1
-				readBytes(4) = 0
-				readBytes(5) = 1
+				bytTxData(0) = SerialConfig.UnitID
+				bytTxData(1) = 16
+				bytTxData(2) = 1
+				bytTxData(4) = 0
+				bytTxData(5) = 1
 				Select Case bytCount1
 					Case 0
-						readBytes(3) = 0
-						readBytes(6) = bytModuleAddress
+						bytTxData(3) = 0
+						bytTxData(6) = bytModuleAddress
 						SerialConfig.UnitID = bytModuleAddress.ToString
 						cmbUnitID.Text = bytModuleAddress.ToString
 					Case 1
-						readBytes(3) = 1
-						readBytes(6) = bytModuleDataConfig
+						bytTxData(3) = 1
+						bytTxData(6) = bytModuleDataConfig
 				End Select
-				SerialConfig.Txbytes = readBytes
-				strRxdata = RS232Communicate(SerialConfig, TimeOut)
-				If strRxdata.Length <> 2 Or TimeOut = True Then
+				SerialConfig.Txbytes = bytTxData
+				strRxdata = RS232Communicate(SerialConfig, blnCommError)
+				If strRxdata.Length <> 2 Or blnCommError = True Then
 					Exit Sub
 				Else
 					Select Case strRxdata
@@ -242,20 +242,20 @@ Partial Public Class fclsFormMain
 				bytModuleAddress = (intWcTime And &HFF00) >> 8  'Use Wc time high byte
 				bytModuleDataConfig = intWcTime And &HFF 'Use Wc time low byte
 
-				ReDim Preserve readBytes(7)
+				ReDim Preserve bytTxData(7)
 
-				readBytes(0) = SerialConfig.UnitID
-				readBytes(1) = 16
-				readBytes(2) = 1
-				readBytes(3) = 2 'Address byte for wheel comp
-				readBytes(4) = 0
-				readBytes(5) = 2
-				readBytes(6) = bytModuleAddress 'High byte
-				readBytes(7) = bytModuleDataConfig 'Low byte
+				bytTxData(0) = SerialConfig.UnitID
+				bytTxData(1) = 16
+				bytTxData(2) = 1
+				bytTxData(3) = 2 'Address byte for wheel comp
+				bytTxData(4) = 0
+				bytTxData(5) = 2
+				bytTxData(6) = bytModuleAddress 'High byte
+				bytTxData(7) = bytModuleDataConfig 'Low byte
 
-				SerialConfig.Txbytes = readBytes
-				strRxdata = RS232Communicate(SerialConfig, TimeOut)
-				If strRxdata.Length <> 2 Or TimeOut = True Then
+				SerialConfig.Txbytes = bytTxData
+				strRxdata = RS232Communicate(SerialConfig, blnCommError)
+				If strRxdata.Length <> 2 Or blnCommError = True Then
 					Exit Sub
 				Else
 					Select Case strRxdata
@@ -446,11 +446,11 @@ Partial Public Class fclsFormMain
 	Public Function WriteDateTime() As Boolean
 
 		Dim cmd As New EthernetCom
-		Dim objReadBytes(12) As Byte, bytTemp As Integer
+		Dim bytTxData(12) As Byte, bytTemp As Integer
 		Dim strTemp As String = "", strAM_PM As String = ""
 		Dim datMyDate As Date, intCounter As Integer = 0
 		Dim strWriteString As String = "", strReturnData As String = ""
-		Dim TimeOut As Boolean = False
+		Dim blnCommError As Boolean = False
 
 		datMyDate = Now
 
@@ -471,26 +471,26 @@ Partial Public Class fclsFormMain
 					End If
 				End If
 				strWriteString &= Chr(bytTemp)
-				objReadBytes(6 + intCounter) = bytTemp
+				bytTxData(6 + intCounter) = bytTemp
 			Next
 
 			strWriteString &= vbNullChar
 
-			objReadBytes(9) = 0 ' Year Little Endien - High Byte
+			bytTxData(9) = 0 ' Year Little Endien - High Byte
 			For intCounter = 3 To 4
 				bytTemp = CByte(Val("&h" & strTemp.Substring(intCounter * 3, 2)))
 				strWriteString &= Chr(bytTemp) ' Send 
-				objReadBytes(7 + intCounter) = bytTemp
+				bytTxData(7 + intCounter) = bytTemp
 			Next
 
-			' Set the sum
+			' Year
 			bytTemp = CByte(Val("&h" & strTemp.Substring(17, 2)))
 			strWriteString &= Chr(bytTemp) ' Send
-			objReadBytes(12) = bytTemp
+			bytTxData(12) = bytTemp
 
 			' Check the protocol and send data accordingly
 			If SerialConfig.Protocol = "Ethernet" Then
-				' Send the network configuration
+				' Send the date and time
 
 				' Transmit string
 				NetworkConfig.strTxData = vbNullChar & Chr(1) & vbNullChar & vbNullChar & vbNullChar & Chr(13) & Chr(255) & Chr(16) & Chr(2) & vbNullChar & vbNullChar & Chr(7) & _
@@ -503,19 +503,19 @@ Partial Public Class fclsFormMain
 
 			ElseIf SerialConfig.Protocol = "Serial" Then
 
-				objReadBytes(0) = SerialConfig.UnitID
-				objReadBytes(1) = 16
-				objReadBytes(2) = 2
-				objReadBytes(3) = 0
-				objReadBytes(4) = 0
-				objReadBytes(5) = 7
+				bytTxData(0) = SerialConfig.UnitID
+				bytTxData(1) = 16
+				bytTxData(2) = 2
+				bytTxData(3) = 0
+				bytTxData(4) = 0
+				bytTxData(5) = 7
 
-				SerialConfig.Txbytes = objReadBytes
+				SerialConfig.Txbytes = bytTxData
 				SerialConfig.BytesToRead = 7
 				SerialPort1.BaudRate = 19200 'Set baud to 19200 to write date and time
-				strReturnData = RS232Communicate(SerialConfig, TimeOut)
+				strReturnData = RS232Communicate(SerialConfig, blnCommError)
 
-				If TimeOut Then Exit Function
+				If blnCommError Then Exit Function
 
 			End If
 
