@@ -2,7 +2,6 @@ Imports System.IO
 Imports Microsoft.Office.Interop
 
 Partial Public Class fclsFormMain
-    Inherits System.Windows.Forms.Form
 
     'Extended functions that require access to main form
 

@@ -1,5 +1,4 @@
 Partial Public Class fclsFormMain
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Decodes hex records from strRxdata into rows of lstEventMonitor (when blnFromMonitor) or

@@ -3,7 +3,6 @@ Imports System.Net
 Imports System.Net.Sockets
 
 Partial Public Class fclsFormMain
-    Inherits System.Windows.Forms.Form
 
 #Region "Modules Configuration"
     ''' <summary>

@@ -1,7 +1,6 @@
 Imports System.Net
 
 Partial Public Class fclsFormMain
-	Inherits System.Windows.Forms.Form
 
 #Region "Write Ethernet Config"
 	Public Function CheckIPFormats() As Boolean

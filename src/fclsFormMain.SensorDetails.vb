@@ -1,5 +1,4 @@
 Partial Public Class fclsFormMain
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Reads every sensor value once, then keeps polling the count and status values while

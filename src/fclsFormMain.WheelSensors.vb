@@ -1,5 +1,4 @@
 Partial Public Class fclsFormMain
-    Inherits System.Windows.Forms.Form
 
 #Region "Wheel Sensor Control Panel events"
 
