@@ -21,7 +21,7 @@ Partial Public Class fclsFormMain
 
         Dim strTemp As String = ""
         Dim strFirmware As String = ""
-        Dim items As New ListViewItem
+        Dim items As ListViewItem
         Dim blnDone As Boolean = False
         Dim strData As String = ""
         Dim bytSetBits As Byte
@@ -270,7 +270,7 @@ Partial Public Class fclsFormMain
         Dim objCom As EthernetCom
         Dim strTemp As String = ""
         Dim strIPAddress As String = ""
-        Dim items As New ListViewItem
+        Dim items As ListViewItem
         Dim blnDone As Boolean = False
         Dim strData As String = ""
         Dim bytSetBits As Byte
